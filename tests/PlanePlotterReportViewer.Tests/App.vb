@@ -1,0 +1,83 @@
+Imports System.Data.SQLite
+Imports PlanePlotter_Report_Viewer
+
+''' <summary>
+''' The program as a person starts it: the host's registry values pointing at a logs folder and an
+''' aircraft database, then the main form's default instance shown on the forms' thread.
+''' </summary>
+Public Module App
+    Public ReadOnly Root As String = IO.Path.Combine(IO.Path.GetTempPath(), "viewer-tests-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Logs As String = IO.Path.Combine(Root, "logs") & IO.Path.DirectorySeparatorChar
+    Public ReadOnly Sbs As String = IO.Path.Combine(Root, "sbs") & IO.Path.DirectorySeparatorChar
+    ''' <summary>Yesterday (UTC) at noon, the report day of the report AutoMail reads.</summary>
+    Public ReadOnly Noon As Date = Date.UtcNow.Date.AddDays(-1).AddHours(12)
+    Public ReadOnly YesterdayReport As String = Logs & "pp_report" & Format(Now.AddDays(-1), "yyyyMMdd") & "00.sqb"
+    Private started As Boolean
+
+    ''' <summary>The main form's default instance; call it on the forms' thread.</summary>
+    Public ReadOnly Property Main As Form1
+        Get
+            Return Global.PlanePlotter_Report_Viewer.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    Public Function Unix(time As Date) As Long
+        Return CLng((time - New Date(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalSeconds)
+    End Function
+
+    ''' <summary>Writes a report with one row for each flight: flightid, type, interested, route,
+    ''' firstalt, lastalt, firstsquawk, lastsquawk, firsttime, lasttime.</summary>
+    Public Sub MakeReport(path As String, ParamArray flights As Object()())
+        Using connection As New SQLiteConnection("Data Source=" & path & ";")
+            connection.Open()
+            Using create As New SQLiteCommand("CREATE TABLE PPreport (flightid TEXT, type TEXT, interested INTEGER, route TEXT, firstalt INTEGER, lastalt INTEGER, firstsquawk INTEGER, lastsquawk INTEGER, firsttime INTEGER, lasttime INTEGER)", connection)
+                create.ExecuteNonQuery()
+            End Using
+            For Each flight In flights
+                Using insert As New SQLiteCommand("INSERT INTO PPreport VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)", connection)
+                    For i = 0 To 9
+                        insert.Parameters.AddWithValue("@p" & i, flight(i))
+                    Next
+                    insert.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>The day's flights: interested, NO-REG, an emergency squawk, one seen once, one whose
+    ''' last time falls on the day before, and ids the report leaves out.</summary>
+    Public Function Flights() As Object()()
+        Dim t = Unix(Noon)
+        Return {
+            New Object() {"4CA123;EIN12A;EI-ABC", "A320", 1, "EIDW-EGLL", 3000, 36000, 2101, 7700, t - 3600, t},
+            New Object() {"400AAA;BAW1;G-ABCD", "B744", 0, "", 1000, 38000, 21, 21, t - 7200, t + 60},
+            New Object() {"4CA999;RYR1;.NO-REG", "", 0, "", 2000, 2500, 7000, 7000, t - 50, t + 50},
+            New Object() {"3C1234;;G-SEEN", "A321", 0, "EDDF-EGLL", 5000, 5000, 1000, 1000, t, t},
+            New Object() {"AAAAAA;OLD1;G-OLDD", "C172", 0, "", 1000, 1000, 7000, 7000, t - 90000, t - 86400},
+            New Object() {"4?????;X;Y", "", 0, "", 0, 0, 0, 0, t, t},
+            New Object() {"XX0001;X;Y", "", 0, "", 0, 0, 0, 0, t, t}}
+    End Function
+
+    ''' <summary>Starts the program once: two reports and one log in the logs folder.</summary>
+    Public Sub Start()
+        If started Then Return
+        IO.Directory.CreateDirectory(Logs)
+        IO.Directory.CreateDirectory(Sbs)
+        IO.Directory.CreateDirectory("Reports")
+        MakeReport(YesterdayReport, Flights())
+        MakeReport(Logs & "pp_report" & Format(Now.AddDays(-2), "yyyyMMdd") & "00.sqb", Flights())
+        IO.File.WriteAllText(Logs & "pp_report" & Format(Now.AddDays(-2), "yyyyMMdd") & "00.log", "log")
+        Using connection As New SQLiteConnection("Data Source=" & Sbs & "basestation.sqb;")
+            connection.Open()
+            Using create As New SQLiteCommand("CREATE TABLE Aircraft (ModeS TEXT, Registration TEXT, ICAOTypeCode TEXT, RegisteredOwners TEXT);" &
+                                              "INSERT INTO Aircraft VALUES ('4CA123', 'EI-ABC', 'A320', 'Green Air');" &
+                                              "INSERT INTO Aircraft VALUES ('4CA999', 'EI-XYZ', 'B738', 'Blue Air')", connection)
+                create.ExecuteNonQuery()
+            End Using
+        End Using
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\COAA\PlanePlotter", "LogDirectory", Logs)
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\COAA\PlanePlotter", "SBSDirectory", Sbs)
+        Ui.Run(Sub() Main.Show())
+        started = True
+    End Sub
+End Module
