@@ -5,7 +5,7 @@ Imports PlanePlotter_Report_Viewer
 ''' The program as a person starts it: the host's registry values pointing at a logs folder and an
 ''' aircraft database, then the main form's default instance shown on the forms' thread.
 ''' </summary>
-Public Module App
+Friend Module App
     Public ReadOnly Root As String = IO.Path.Combine(IO.Path.GetTempPath(), "viewer-tests-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly Logs As String = IO.Path.Combine(Root, "logs") & IO.Path.DirectorySeparatorChar
     Public ReadOnly Sbs As String = IO.Path.Combine(Root, "sbs") & IO.Path.DirectorySeparatorChar
@@ -20,6 +20,33 @@ Public Module App
             Return Global.PlanePlotter_Report_Viewer.My.MyProject.Forms.Form1
         End Get
     End Property
+
+    ''' <summary>The program's own settings.</summary>
+    Public ReadOnly Property Settings As Global.PlanePlotter_Report_Viewer.My.MySettings
+        Get
+            Return Global.PlanePlotter_Report_Viewer.My.MySettings.Default
+        End Get
+    End Property
+
+    ''' <summary>Drops a file on the main window's path box; call it on the forms' thread.</summary>
+    Public Sub Drop(path As String)
+        Dim args As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.DBPathBox, {args})
+    End Sub
+
+    ''' <summary>Drops the report on the main window and loads it with Full Log.</summary>
+    Public Sub LoadReport(Optional path As String = Nothing)
+        Start()
+        Ui.Run(Sub() Drop(If(path, YesterdayReport)))
+        Ui.Run(Sub() Main.FullLogBut.PerformClick())
+        Ui.WaitUntil(Function() Not Main.BackgroundWorker1.IsBusy AndAlso Main.MainGB.Enabled)
+    End Sub
+
+    ''' <summary>The grid's rows as shown, each cell by column name.</summary>
+    Public Function Rows() As List(Of Dictionary(Of String, String))
+        Return Ui.Run(Function() Main.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(
+            Function(r) Main.DataGridView1.Columns.Cast(Of DataGridViewColumn)().ToDictionary(Function(c) c.Name, Function(c) r.Cells(c.Index).Value.ToString())).ToList())
+    End Function
 
     Public Function Unix(time As Date) As Long
         Return CLng((time - New Date(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalSeconds)
