@@ -43,15 +43,23 @@ Public Class DataGridViewAutoFilterColumnHeaderCell
         ControlPaint.DrawComboButton(graphics, ButtonBounds(cellBounds), ButtonState.Flat)
     End Sub
 
-    Protected Overrides Sub OnMouseClick(e As DataGridViewCellMouseEventArgs)
-        MyBase.OnMouseClick(e)
-        If e.Button <> MouseButtons.Left OrElse DataGridView Is Nothing OrElse OwningColumn Is Nothing Then Exit Sub
-        Dim cellBounds = DataGridView.GetCellDisplayRectangle(ColumnIndex, -1, False)
+    Private WithEvents grid As DataGridView
+
+    ' The grid's header click event is used rather than the cell's OnMouseClick, which Mono's grid
+    ' does not call.
+    Protected Overrides Sub OnDataGridViewChanged()
+        MyBase.OnDataGridViewChanged()
+        grid = DataGridView
+    End Sub
+
+    Private Sub grid_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles grid.ColumnHeaderMouseClick
+        If e.ColumnIndex <> ColumnIndex OrElse e.Button <> MouseButtons.Left OrElse OwningColumn Is Nothing Then Exit Sub
+        Dim cellBounds = grid.GetCellDisplayRectangle(ColumnIndex, -1, False)
         If ButtonBounds(New Rectangle(0, 0, cellBounds.Width, cellBounds.Height)).Contains(e.X, e.Y) Then
             ShowDropDown(cellBounds)
-        ElseIf OwningColumn.SortMode <> DataGridViewColumnSortMode.NotSortable AndAlso DataGridView.DataSource IsNot Nothing Then
+        ElseIf grid.DataSource IsNot Nothing Then
             Dim direction = If(SortGlyphDirection = SortOrder.Ascending, ComponentModel.ListSortDirection.Descending, ComponentModel.ListSortDirection.Ascending)
-            DataGridView.Sort(OwningColumn, direction)
+            grid.Sort(OwningColumn, direction)
         End If
     End Sub
 
