@@ -925,7 +925,7 @@ Public Class Form1
         Next r
         writer.Close()
 
-        System.Diagnostics.Process.Start("Reports\PPLVLog-" & datetimestring & ".txt")
+        MonoShell.Open("Reports\PPLVLog-" & datetimestring & ".txt")
 
     End Sub
 
@@ -990,13 +990,13 @@ Public Class Form1
 
     Private Sub HelpFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpFileToolStripMenuItem.Click
         If File.Exists("PlanePlotter Report Viewer.chm") Then
-            System.Diagnostics.Process.Start("PlanePlotter Report Viewer.chm")
+            MonoShell.Open("PlanePlotter Report Viewer.chm")
         Else : MsgBox("PlanePlotter Report Viewer.chm can not be found", MsgBoxStyle.Exclamation)
         End If
     End Sub
 
     Private Sub WebsiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WebsiteToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.viewer-author.example/planeplotter/ppreportviewer.php")
+        MonoShell.Open("http://www.viewer-author.example/planeplotter/ppreportviewer.php")
 
     End Sub
 
@@ -1107,7 +1107,7 @@ Public Class Form1
     End Sub
 
     Private Sub DonateBut_Click(sender As Object, e As EventArgs) Handles DonateBut.Click
-        System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=PAYPAL_BUSINESS_ID&lc=GB&item_name=PlanePlotter%20Log%20Viewer&item_number=PlanePlotter%20Log%20Viewer&currency_code=GBP&bn=PP%2dDonationsBF%3abtn_donate_SM%2egif%3aNonHosted")
+        MonoShell.Open("https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=PAYPAL_BUSINESS_ID&lc=GB&item_name=PlanePlotter%20Log%20Viewer&item_number=PlanePlotter%20Log%20Viewer&currency_code=GBP&bn=PP%2dDonationsBF%3abtn_donate_SM%2egif%3aNonHosted")
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click

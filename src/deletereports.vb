@@ -387,8 +387,8 @@ Public Class deletereports
 
     End Sub
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles OpenLogsBut.Click
-        ' Opens the folder in the shell. Process.Start throws if LogDirectory does not exist.
-        Process.Start(LogDirectory)
+        ' Opens the folder in the shell.
+        MonoShell.Open(LogDirectory)
     End Sub
 
     Private Sub fileAlert_CheckedChanged(sender As Object, e As EventArgs) Handles fileAlert.CheckedChanged
@@ -424,7 +424,7 @@ Public Class deletereports
     Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles Button2.Click
         ' "Reports" is relative, so it resolves against the current working directory, not the
         ' executable's folder.
-        Process.Start("Reports")
+        MonoShell.Open("Reports")
     End Sub
 
     Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click

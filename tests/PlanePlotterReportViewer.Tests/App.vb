@@ -1,5 +1,4 @@
 Imports System.Data.SQLite
-Imports PlanePlotter_Report_Viewer
 
 ''' <summary>
 ''' The program as a person starts it: the host's registry values pointing at a logs folder and an
@@ -47,6 +46,12 @@ Friend Module App
         Return Ui.Run(Function() Main.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(
             Function(r) Main.DataGridView1.Columns.Cast(Of DataGridViewColumn)().ToDictionary(Function(c) c.Name, Function(c) r.Cells(c.Index).Value.ToString())).ToList())
     End Function
+
+    ''' <summary>Waits until the program has handed target to the shell (the recording xdg-open).</summary>
+    Public Sub WaitForShell(target As String)
+        Dim log = Environment.GetEnvironmentVariable("SHELL_LOG")
+        Ui.WaitUntil(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Contains(target), 10)
+    End Sub
 
     Public Function Unix(time As Date) As Long
         Return CLng((time - New Date(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalSeconds)
