@@ -60,6 +60,12 @@ Public Module Ui
         If failure IsNot Nothing Then Throw New InvalidOperationException(failure.Message, failure)
     End Sub
 
+    ''' <summary>Starts action on the forms' thread without waiting, for one that opens a modal dialog.</summary>
+    Public Sub Begin(action As Action)
+        Start()
+        marshal.BeginInvoke(action)
+    End Sub
+
     Public Function Run(Of T)(getter As Func(Of T)) As T
         Dim result As T
         Run(Sub() result = getter())
