@@ -53,6 +53,19 @@ Friend Module App
         Ui.WaitUntil(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Contains(target), 10)
     End Sub
 
+    ''' <summary>The value of a setting as the program stored it in its user.config.</summary>
+    Public Function Stored(name As String) As String
+        Dim config = IO.Directory.GetFiles(Environment.GetEnvironmentVariable("HOME") & "/.local/share", "user.config", IO.SearchOption.AllDirectories).
+            Single(Function(f) f.Contains("xunit.console"))
+        Dim setting = Xml.Linq.XDocument.Load(config).Descendants("setting").SingleOrDefault(Function(e) e.Attribute("name").Value = name)
+        Return setting?.Element("value").Value
+    End Function
+
+    ''' <summary>Calls a control's protected On... method, as the input it stands for would.</summary>
+    Public Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
     Public Function Unix(time As Date) As Long
         Return CLng((time - New Date(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalSeconds)
     End Function
@@ -107,8 +120,11 @@ Friend Module App
                 create.ExecuteNonQuery()
             End Using
         End Using
-        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\COAA\PlanePlotter", "LogDirectory", Logs)
-        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\COAA\PlanePlotter", "SBSDirectory", Sbs)
+        Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\COAA\PlanePlotter")
+            key.SetValue("LogDirectory", Logs)
+            key.SetValue("SBSDirectory", Sbs)
+            key.Flush()
+        End Using
         Ui.Run(Sub() Main.Show())
         started = True
     End Sub

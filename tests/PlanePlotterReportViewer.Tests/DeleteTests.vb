@@ -21,6 +21,7 @@ Public Class DeleteTests
             Next
         Next
         comms.LogDirectory = folder
+        Touch("Reports/PPLVLog-count.txt", 0)
         Ui.TakeBoxes()
         Ui.Begin(Sub() Main.RepCountBut.PerformClick())
         Ui.WaitUntil(Function() Dialog.Visible)
@@ -45,11 +46,6 @@ Public Class DeleteTests
 
     <Fact>
     Public Sub DialogShowsTheCountOfEachKind()
-        Touch("Reports/PPLVLog-count.txt", 0)
-        Ui.Run(Sub() Dialog.Close())
-        Ui.WaitUntil(Function() Not Dialog.Visible)
-        Ui.Begin(Sub() Main.RepCountBut.PerformClick())
-        Ui.WaitUntil(Function() Dialog.Visible)
         Assert.Equal({"4", "4", "4", "4", "4"}, Ui.Run(Function() {Dialog.Label2.Text, Dialog.Label4.Text, Dialog.Label8.Text, Dialog.Label9.Text, Dialog.Label10.Text}))
         Assert.Equal(IO.Directory.GetFiles("Reports", "PPLVLog-*.txt").Length.ToString(), Ui.Run(Function() Dialog.Label15.Text))
         Assert.Equal("File counts: Sqb: 4 Logs: 4", Ui.Run(Function() Main.RepCountBut.Text))
@@ -57,10 +53,11 @@ Public Class DeleteTests
 
     <Fact>
     Public Sub ReminderHighlightsTheButtonWhenACountIsOverItsNumber()
+        Settings.intcolour = Color.Gold
         Settings.filealert = True
         Settings.filealertdays = 3
         Ui.Run(Sub() Main.setcolours())
-        Assert.Equal(Settings.intcolour, Ui.Run(Function() Main.RepCountBut.BackColor))
+        Assert.Equal(Color.Gold, Ui.Run(Function() Main.RepCountBut.BackColor))
         Settings.filealertdays = 4
         Ui.Run(Sub() Main.setcolours())
         Assert.Equal(Settings.WinBack, Ui.Run(Function() Main.RepCountBut.BackColor))
@@ -140,7 +137,8 @@ Public Class DeleteTests
                    Dialog.Button9.PerformClick()
                End Sub)
         Ui.WaitUntil(Function() Not Dialog.Visible)
-        Settings.Reload()
+        Assert.Equal({"11", "12", "13", "14", "15", "16", "True", "17"}, {"delsqb", "dellog", "delmulti", "delgsmu", "delalert", "pprvreportscount", "filealert", "filealertdays"}.Select(AddressOf Stored))
+        Ui.Run(Sub() Dialog.Dispose())
         Ui.Begin(Sub() Main.RepCountBut.PerformClick())
         Ui.WaitUntil(Function() Dialog.Visible)
         Assert.Equal({"11", "12", "13", "14", "15", "16", "17"}, Ui.Run(Function() {Dialog.RepTextBox.Text, Dialog.LogTextBox.Text, Dialog.MultiTextBox.Text, Dialog.GSTextBox.Text, Dialog.AlertTextBox.Text, Dialog.TextBox6.Text, Dialog.filealertdaysbox.Text}))

@@ -9,10 +9,6 @@ Public Class FilterTests
         Return App.Rows().Select(Function(r) r("HexCode")).OrderBy(Function(h) h).ToArray()
     End Function
 
-    Private Shared Sub Invoke(target As Object, method As String, args As EventArgs)
-        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
-    End Sub
-
     <Fact>
     Public Sub QuickFiltersShowOnlyTheirRowsAndClearTheOthers()
         Ui.Run(Sub() Main.IntCB.Checked = True)
@@ -29,7 +25,7 @@ Public Class FilterTests
 
     <Fact>
     Public Sub ShiftTurnsNoRegIntoRescan()
-        Ui.Run(Sub() Invoke(Main, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey)))
+        Ui.Run(Sub() Raise(Main, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey)))
         Assert.Equal("Rescan", Ui.Run(Function() Main.NORegCB.Text))
         Ui.Run(Sub() Main.NORegCB.Checked = True)
         Assert.Equal("No-Reg", Ui.Run(Function() Main.NORegCB.Text))
@@ -56,7 +52,7 @@ Public Class FilterTests
         Ui.Run(Sub()
                    Dim row = Main.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("HexCode").Value.ToString() = "400AAA")
                    Main.DataGridView1.CurrentCell = row.Cells("Type")
-                   Invoke(Main.DataGridView1, "OnClick", EventArgs.Empty)
+                   Raise(Main.DataGridView1, "OnClick", EventArgs.Empty)
                End Sub)
         Assert.Equal("Display all B744 Type", Ui.Run(Function() Main.GetDataToolStripMenuItem.Text))
         Ui.Run(Sub() Main.GetDataToolStripMenuItem.PerformClick())
@@ -74,16 +70,16 @@ Public Class FilterTests
                               Dim bounds = grid.GetCellDisplayRectangle(grid.Columns(column).Index, -1, False)
                               Dim x = If(onButton, bounds.Right - 8, bounds.Left + 4)
                               Dim args As New MouseEventArgs(MouseButtons.Left, 1, x, bounds.Top + bounds.Height \ 2, 0)
-                              Invoke(grid, "OnMouseDown", args)
-                              Invoke(grid, "OnMouseUp", args)
-                              Invoke(grid, "OnMouseClick", args)
+                              Raise(grid, "OnMouseDown", args)
+                              Raise(grid, "OnMouseUp", args)
+                              Raise(grid, "OnMouseClick", args)
                           End Sub
         Ui.Run(Sub() clickHeader("Type", True))
         Dim list = Ui.Run(Function() Main.DataGridView1.Controls.OfType(Of ListBox)().Single())
         Assert.Equal({"(All)", "A320", "A321", "B744", "----"}.OrderBy(Function(v) v), Ui.Run(Function() list.Items.Cast(Of String)().OrderBy(Function(v) v).ToArray()))
         Ui.Run(Sub()
                    list.SelectedItem = "A321"
-                   Invoke(list, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                   Raise(list, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
                End Sub)
         Assert.Equal({"3C1234"}, Hexes())
         Ui.Run(Sub() Main.ClearFilter.PerformClick())

@@ -26,11 +26,20 @@ Public Module Ui
         loopThread.SetApartmentState(ApartmentState.STA)
         loopThread.IsBackground = True
         loopThread.Start()
-        ready.Wait()
+        If Not ready.Wait(TimeSpan.FromSeconds(30)) Then Throw New TimeoutException("the forms' thread did not start")
     End Sub
+
+    Private Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Dim children = parent.Controls.Cast(Of Control)()
+        Return children.Concat(children.SelectMany(Function(c) AllControls(c)))
+    End Function
 
     Private Sub AnswerBoxes(sender As Object, e As EventArgs)
         Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        ' A colour dialog keeps the colour it was given.
+        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible).ToList()
+            AllControls(dialog).OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+        Next
         For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible).ToList()
             Dim buttons = CType(box.GetType().GetField("buttons", flags).GetValue(box), Button())
             If buttons Is Nothing OrElse buttons(0) Is Nothing Then Continue For

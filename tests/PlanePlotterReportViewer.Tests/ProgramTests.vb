@@ -1,0 +1,77 @@
+''' <summary>The program run as its own process, as the README starts it, for the jobs that end or
+''' restart it; xdotool clicks and types on its windows.</summary>
+Public Class ProgramTests
+    Private Shared Function Run(file As String, arguments As String, Optional home As String = Nothing, Optional output As Boolean = False) As Process
+        Dim info As New ProcessStartInfo(file, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = output}
+        If home IsNot Nothing Then info.EnvironmentVariables("HOME") = home
+        Return Process.Start(info)
+    End Function
+
+    ''' <summary>Waits for a window whose title matches name and returns its id.</summary>
+    Private Shared Function WindowNamed(name As String) As String
+        Dim search = Run("timeout", "20 xdotool search --sync --onlyvisible --name """ & name & """", output:=True)
+        Dim id = search.StandardOutput.ReadToEnd().Split(ControlChars.Lf)(0).Trim()
+        search.WaitForExit()
+        Assert.NotEqual("", id)
+        Threading.Thread.Sleep(3000)
+        Return id
+    End Function
+
+    Private Shared Sub Xdotool(arguments As String)
+        Threading.Thread.Sleep(700)
+        Run("xdotool", arguments).WaitForExit()
+    End Sub
+
+    Private Shared Function ProgramIds() As Integer()
+        Return IO.Directory.GetDirectories("/proc").Select(Function(d) IO.Path.GetFileName(d)).Where(Function(d) d.All(AddressOf Char.IsDigit)).
+            Where(Function(d)
+                      Try
+                          Return IO.File.ReadAllText("/proc/" & d & "/cmdline").Contains("PlanePlotterReportViewer.exe")
+                      Catch
+                          Return False
+                      End Try
+                  End Function).Select(Function(d) CInt(d)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub WithoutALogsFolderItSaysSoAndClosesWithoutAsking()
+        Dim home = IO.Path.Combine(Root, "no-logs-home")
+        IO.Directory.CreateDirectory(home)
+        Using program = Run("mono", "PlanePlotterReportViewer.exe", home)
+            Xdotool("mousemove --window " & WindowNamed("^Error$") & " 193 80 click 1")
+            Assert.True(program.WaitForExit(20000), "the program did not close")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ResetPutsEverySettingBackAndStartsTheProgramAgain()
+        App.Start()
+        Ui.Run(Sub() Main.Hide())
+        Try
+            ResetAndRestart()
+        Finally
+            Ui.Run(Sub() Main.Show())
+        End Try
+    End Sub
+
+    Private Sub ResetAndRestart()
+        Using program = Run("mono", "PlanePlotterReportViewer.exe")
+            Dim window = WindowNamed("Report Viewer Ver 2.6")
+            Xdotool("mousemove --window " & window & " 308 87 click 1")
+            Dim folder = Environment.GetEnvironmentVariable("HOME") & "/.local/share/PlanePlotterReportViewer"
+            Dim configs = Function() If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "user.config", IO.SearchOption.AllDirectories), {})
+            Ui.WaitUntil(Function() configs().Any(Function(f) IO.File.ReadAllText(f).Contains("<setting name=""incroutes"" serializeAs=""String"">" & vbLf & "    <value>True")))
+            Xdotool("mousemove --window " & window & " 19 12 click 1")
+            Xdotool("mousemove --window " & window & " 63 65 click 1")
+            Xdotool("mousemove --window " & window & " 234 67 click 1")
+            Xdotool("mousemove --window " & WindowNamed("^Reset to Defaults\?$") & " 111 69 click 1")
+            Assert.True(program.WaitForExit(20000), "the program did not close")
+            Ui.WaitUntil(Function() ProgramIds().Length = 1)
+            Try
+                Assert.DoesNotContain("<value>True", IO.File.ReadAllText(configs().Single()).Split({"incroutes"}, StringSplitOptions.None)(1).Split({"</setting>"}, StringSplitOptions.None)(0))
+            Finally
+                Process.GetProcessById(ProgramIds().Single()).Kill()
+            End Try
+        End Using
+    End Sub
+End Class
