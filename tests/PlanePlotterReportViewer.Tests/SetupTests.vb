@@ -10,6 +10,7 @@ Public Class SetupTests
 
     Public Sub New()
         App.Start()
+        MailTests.SaveMailSettings()
         Ui.TakeBoxes()
         Open()
     End Sub

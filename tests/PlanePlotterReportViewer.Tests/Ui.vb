@@ -36,9 +36,10 @@ Public Module Ui
 
     Private Sub AnswerBoxes(sender As Object, e As EventArgs)
         Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        ' A colour dialog keeps the colour it was given.
-        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible).ToList()
-            AllControls(dialog).OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+        ' A colour dialog keeps the colour it was given; an unhandled exception's dialog goes on, so
+        ' the test fails on its own check instead of waiting.
+        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) (f.GetType().Name = "DialogForm" OrElse f.GetType().Name = "ThreadExceptionDialog") AndAlso f.Visible).ToList()
+            AllControls(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK" OrElse b.Text.Replace("&", "") = "Continue").PerformClick()
         Next
         For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible).ToList()
             Dim buttons = CType(box.GetType().GetField("buttons", flags).GetValue(box), Button())
