@@ -55,22 +55,33 @@ Public Class ProgramTests
     End Sub
 
     Private Sub ResetAndRestart()
+        Dim others = ProgramIds()
         Using program = Run("mono", "PlanePlotterReportViewer.exe")
             Dim window = WindowNamed("Report Viewer Ver 2.6")
-            Xdotool("mousemove --window " & window & " 308 87 click 1")
             Dim folder = Environment.GetEnvironmentVariable("HOME") & "/.local/share/PlanePlotterReportViewer"
             Dim configs = Function() If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "user.config", IO.SearchOption.AllDirectories), {})
-            Ui.WaitUntil(Function() configs().Any(Function(f) IO.File.ReadAllText(f).Contains("<setting name=""incroutes"" serializeAs=""String"">" & vbLf & "    <value>True")))
+            Dim routesOn = Function() configs().Any(Function(f) IO.File.ReadAllText(f).Contains("<setting name=""incroutes"" serializeAs=""String"">" & vbLf & "    <value>True"))
+            ' Routes is saved as soon as it is ticked; the click is made again if the first was lost.
+            For attempt = 1 To 3
+                If routesOn() Then Exit For
+                Xdotool("mousemove --window " & window & " 308 87 click 1")
+                Dim deadline = Date.Now.AddSeconds(10)
+                While Not routesOn() AndAlso Date.Now < deadline
+                    Threading.Thread.Sleep(200)
+                End While
+            Next
+            Assert.True(routesOn())
             Xdotool("mousemove --window " & window & " 19 12 click 1")
             Xdotool("mousemove --window " & window & " 63 65 click 1")
             Xdotool("mousemove --window " & window & " 234 67 click 1")
             Xdotool("mousemove --window " & WindowNamed("^Reset to Defaults\?$") & " 111 69 click 1")
             Assert.True(program.WaitForExit(20000), "the program did not close")
-            Ui.WaitUntil(Function() ProgramIds().Length = 1)
+            Dim restarted = Function() ProgramIds().Except(others).ToArray()
+            Ui.WaitUntil(Function() restarted().Length = 1)
             Try
                 Assert.DoesNotContain("<value>True", IO.File.ReadAllText(configs().Single()).Split({"incroutes"}, StringSplitOptions.None)(1).Split({"</setting>"}, StringSplitOptions.None)(0))
             Finally
-                Process.GetProcessById(ProgramIds().Single()).Kill()
+                Process.GetProcessById(restarted().Single()).Kill()
             End Try
         End Using
     End Sub
