@@ -96,7 +96,7 @@ Public Class DeleteTests
                End Sub)
         Ui.Answer("Yes")
         Ui.Run(Sub() Dialog.AllInOneBut.PerformClick())
-        Ui.WaitUntil(Function() Ui.TakeBoxes().Contains("Files have been removed") OrElse False, 30)
+        Ui.WaitUntil(Function() Ui.TakeBoxes().Contains("Files have been removed"), 30)
         Assert.Equal({"pp_report1.sqb", "pp_report6.sqb"}, Left("*.sqb"))
         Assert.Equal(4, Left("pp_report*.log").Length)
         Assert.Equal({"gstest1.txt"}, Left("gstest*.txt"))
