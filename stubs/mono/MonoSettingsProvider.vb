@@ -1,10 +1,12 @@
 ' Stand-in for defects of Mono's settings store. Mono writes every setting still at its default back
 ' as an empty value on the first Save (colours then read back as Color.Empty, strings as ""), its
 ' provider's Reset stores nothing, and its ApplicationSettingsBase.Reset saves the values it held
-' right after, which puts them back. This provider hands on only the values that are not at their
-' default, reads an empty or missing stored value as the setting's default, and under Mono makes the save that
-' follows a Reset store every setting at its default; so defaults and unset strings stay as they are
-' across runs and a reset. MySettings names it; it is compiled into the program.
+' right after, which puts them back. This provider hands on, as .NET's own does, only the values that
+' the program set: changed (IsDirty) and not at their default (on Mono a value never read in the run
+' is not at its default, and a colour read from its default is changed). It reads an empty or missing
+' stored value as the setting's default, and under Mono makes the save that follows a Reset store
+' every setting at its default; so defaults and unset strings stay as they are across runs and a
+' reset. MySettings names it; it is compiled into the program.
 Public Class MonoSettingsProvider
     Inherits Global.System.Configuration.LocalFileSettingsProvider
     Implements Global.System.Configuration.IApplicationSettingsProvider
@@ -18,7 +20,7 @@ Public Class MonoSettingsProvider
                 Dim reset As New Global.System.Configuration.SettingsPropertyValue(value.Property)
                 reset.PropertyValue = reset.PropertyValue
                 changed.Add(reset)
-            ElseIf Not value.UsingDefaultValue Then
+            ElseIf value.IsDirty AndAlso Not value.UsingDefaultValue Then
                 changed.Add(value)
             End If
         Next

@@ -33,6 +33,26 @@ Public Class ProgramTests
                   End Function).Select(Function(d) CInt(d)).ToArray()
     End Function
 
+    ''' <summary>Clicks at x, y on window until condition holds, again if a click is lost.</summary>
+    Private Shared Sub ClickUntil(window As String, x As Integer, y As Integer, condition As Func(Of Boolean))
+        For attempt = 1 To 3
+            If condition() Then Exit For
+            Xdotool("mousemove --window " & window & " " & x & " " & y & " click 1")
+            Dim deadline = Date.Now.AddSeconds(10)
+            While Not condition() AndAlso Date.Now < deadline
+                Threading.Thread.Sleep(200)
+            End While
+        Next
+        Assert.True(condition())
+    End Sub
+
+    ''' <summary>The program's stored settings under home, "" before its first save.</summary>
+    Private Shared Function Config(home As String) As String
+        Dim folder = home & "/.local/share/PlanePlotterReportViewer"
+        If Not IO.Directory.Exists(folder) Then Return ""
+        Return String.Concat(IO.Directory.GetFiles(folder, "user.config", IO.SearchOption.AllDirectories).Select(AddressOf IO.File.ReadAllText))
+    End Function
+
     <Fact>
     Public Sub WithoutALogsFolderItSaysSoAndClosesWithoutAsking()
         Dim home = IO.Path.Combine(Root, "no-logs-home")
@@ -54,23 +74,35 @@ Public Class ProgramTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SetupOpensWholeAfterATickHasSavedTheSettings()
+        App.Start()
+        Dim home = IO.Path.Combine(Root, "saved-home")
+        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(Environment.GetEnvironmentVariable("HOME") & "/.mono", home & "/.mono")
+        Ui.Run(Sub() Main.Hide())
+        Using program = Run("mono", "PlanePlotterReportViewer.exe", home)
+            Try
+                Dim window = WindowNamed("Report Viewer Ver 2.6")
+                ClickUntil(window, 230, 87, Function() Config(home).Contains("incops"))
+                ' Only what the program set is stored: no setting it never set is written empty.
+                Assert.DoesNotContain("<value>" & vbLf, Config(home))
+                Xdotool("mousemove --window " & window & " 19 12 click 1")
+                Xdotool("mousemove --window " & window & " 63 36 click 1")
+                WindowNamed("Setup$")
+            Finally
+                program.Kill()
+                Ui.Run(Sub() Main.Show())
+            End Try
+        End Using
+    End Sub
+
     Private Sub ResetAndRestart()
         Dim others = ProgramIds()
         Using program = Run("mono", "PlanePlotterReportViewer.exe")
             Dim window = WindowNamed("Report Viewer Ver 2.6")
-            Dim folder = Environment.GetEnvironmentVariable("HOME") & "/.local/share/PlanePlotterReportViewer"
-            Dim configs = Function() If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "user.config", IO.SearchOption.AllDirectories), {})
-            Dim routesOn = Function() configs().Any(Function(f) IO.File.ReadAllText(f).Contains("<setting name=""incroutes"" serializeAs=""String"">" & vbLf & "    <value>True"))
-            ' Routes is saved as soon as it is ticked; the click is made again if the first was lost.
-            For attempt = 1 To 3
-                If routesOn() Then Exit For
-                Xdotool("mousemove --window " & window & " 308 87 click 1")
-                Dim deadline = Date.Now.AddSeconds(10)
-                While Not routesOn() AndAlso Date.Now < deadline
-                    Threading.Thread.Sleep(200)
-                End While
-            Next
-            Assert.True(routesOn())
+            Dim home = Environment.GetEnvironmentVariable("HOME")
+            ' Routes is saved as soon as it is ticked.
+            ClickUntil(window, 308, 87, Function() Config(home).Contains("<setting name=""incroutes"" serializeAs=""String"">" & vbLf & "    <value>True"))
             Xdotool("mousemove --window " & window & " 19 12 click 1")
             Xdotool("mousemove --window " & window & " 63 65 click 1")
             Xdotool("mousemove --window " & window & " 234 67 click 1")
@@ -79,7 +111,7 @@ Public Class ProgramTests
             Dim restarted = Function() ProgramIds().Except(others).ToArray()
             Ui.WaitUntil(Function() restarted().Length = 1)
             Try
-                Assert.DoesNotContain("<value>True", IO.File.ReadAllText(configs().Single()).Split({"incroutes"}, StringSplitOptions.None)(1).Split({"</setting>"}, StringSplitOptions.None)(0))
+                Assert.DoesNotContain("<value>True", Config(home).Split({"incroutes"}, StringSplitOptions.None)(1).Split({"</setting>"}, StringSplitOptions.None)(0))
             Finally
                 Process.GetProcessById(restarted().Single()).Kill()
             End Try
