@@ -603,15 +603,8 @@ Public Class Form1
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Try
-            Me.Cursor() = Cursors.WaitCursor
-            dt.Rows.Clear()
-            DataGridView1.DataSource = Nothing
-
             Dim arg As String = e.Argument.ToString()
-            ProgressBar1.Value = 0
-            ' count must be set by FullLogBut_Click before the worker starts. The bar advances
-            ' once per row read, not once per row kept.
-            ProgressBar1.Maximum = count
+            Dim read As Integer = 0
             If arg = "All" Then
                 If My.Settings.FirstLastTimes = True Then
                     ' Rows whose flightid contains "?" or starts with "XX" are skipped. With
@@ -726,10 +719,10 @@ Public Class Form1
 
                                 dt.Rows.Add(row)
                             End If
-                            ProgressBar1.Value += 1
+                            read += 1
                             ' ReportProgress works only because the designer sets
                             ' WorkerReportsProgress to True.
-                            BackgroundWorker1.ReportProgress(Convert.ToInt32(ProgressBar1.Value))
+                            BackgroundWorker1.ReportProgress(read)
                         End While
                         myReader.Dispose()
                         sqliteConn.Close()
@@ -748,7 +741,7 @@ Public Class Form1
     End Sub
 
     Private Sub BackgroundWorker1_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
-        ProgressBar1.Value = ProgressBar1.Value
+        ProgressBar1.Value = e.ProgressPercentage
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -830,6 +823,13 @@ Public Class Form1
             Else
                 count = comms.GetTotalRecord("SELECT COUNT (*) FROM PPreport WHERE flightid NOT LIKE '?' and flightid NOT LIKE 'XX%'", LogDB)
             End If
+            Me.Cursor() = Cursors.WaitCursor
+            dt.Rows.Clear()
+            DataGridView1.DataSource = Nothing
+            ProgressBar1.Value = 0
+            ' count must be set by FullLogBut_Click before the worker starts. The bar advances
+            ' once per row read, not once per row kept.
+            ProgressBar1.Maximum = count
             BackgroundWorker1.RunWorkerAsync("All")
             Me.Cursor() = Cursors.Default
         Catch ex As Exception
