@@ -46,11 +46,12 @@ Public Class ProgramTests
         Assert.True(condition())
     End Sub
 
-    ''' <summary>The program's stored settings under home, "" before its first save.</summary>
+    ''' <summary>The program's one settings file under home, "" before its first save.</summary>
     Private Shared Function Config(home As String) As String
         Dim folder = home & "/.local/share/PlanePlotterReportViewer"
         If Not IO.Directory.Exists(folder) Then Return ""
-        Return String.Concat(IO.Directory.GetFiles(folder, "user.config", IO.SearchOption.AllDirectories).Select(AddressOf IO.File.ReadAllText))
+        Dim file = IO.Directory.GetFiles(folder, "user.config", IO.SearchOption.AllDirectories).SingleOrDefault()
+        Return If(file Is Nothing, "", IO.File.ReadAllText(file))
     End Function
 
     <Fact>
