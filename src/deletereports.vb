@@ -429,7 +429,7 @@ Public Class deletereports
 
     Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
 
-        Dim result = MessageBox.Show("Remove all PPLVLog-*.txt files older than " & TextBox6.Text & " Day(s)", "Delete Files?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        Dim result = MessageBox.Show("Remove all PPLVLog-*.txt and PPLog-*.txt files older than " & TextBox6.Text & " Day(s)", "Delete Files?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = DialogResult.Yes Then
             Try
                 ' Both the DirectoryInfo lookup and the GetFiles call below use this relative
@@ -442,12 +442,12 @@ Public Class deletereports
 
                 ' Walk through each file in the directory
                 For Each file As System.IO.FileInfo In filesTop
-                    ' Get the difference of time between now and the LastWriteTime of the current file
-                    Dim timeDifference As TimeSpan = Now - file.LastWriteTime
-                    ' If the file is older than the limit then delete it
-                    If timeDifference.Days > CInt(TextBox6.Text) Then file.Delete()
+                    ' Get the difference of time between now and the date of the LastWriteTime of the current file
+                    Dim timeDifference As TimeSpan = Now - file.LastWriteTime.Date
+                    ' If the file is older than the limit then move it to the recycle bin
+                    If timeDifference.TotalDays > CInt(TextBox6.Text) Then My.Computer.FileSystem.DeleteFile(file.FullName, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
                 Next
-                ' This loop uses the same midnight cutoff as the Remove handlers.
+                ' This loop and the one above use the same midnight cutoff as the Remove handlers.
                 For Each foundFile As String In My.Computer.FileSystem.GetFiles("Reports", FileIO.SearchOption.SearchTopLevelOnly, "PPLVLog-*.txt")
                     Dim modifiedDate As Date = IO.File.GetLastWriteTime(foundFile).Date
                     If modifiedDate < Now.AddDays(-CInt(TextBox6.Text)) Then
