@@ -12,6 +12,7 @@ Public Class Form1
     Private LogDate As String
     Public intTotalRec As Integer
     Public reportTime As String
+    Dim autoreportTime As String
     Dim reset As String
     Public Shared progname As String = "PlanePlotter Report Viewer"
     Public Shared progver As String = "Ver 2.6 "
@@ -1262,8 +1263,8 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
             End If
             autorepname = "pp_report" & Format(Now.AddDays(-1), "yyyyMMdd") & "00.sqb"
             ' The scheduled mail always reads yesterday's report from the logs folder, independent
-            ' of whatever file is loaded in the grid.
-            reportTime = comms.UnixToDate(GetDate("SELECT lasttime FROM PPreport order by lasttime desc limit 1", comms.LogDirectory & (autorepname)))
+            ' of whatever file is loaded in the grid, and keeps its day apart from reportTime.
+            autoreportTime = comms.UnixToDate(GetDate("SELECT lasttime FROM PPreport order by lasttime desc limit 1", comms.LogDirectory & (autorepname)))
 
             Using sqliteConn As New SQLiteConnection("Data Source=" & comms.LogDirectory & (autorepname) & ";")
                 Using sqliteCmd As New SQLiteCommand(arg, sqliteConn)
@@ -1328,7 +1329,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
 
                             'People dont want records showing that didn't last the day out!
                             ' So add rows that the lastime = reportday!
-                            If lasttimestring(0) = reportTime Then
+                            If lasttimestring(0) = autoreportTime Then
                                 Dim row As DataRow
                                 row = dtauto.NewRow()
 
@@ -1380,7 +1381,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
             ' ".NO-REG" rows are reported as "Unknowns" in the mail summary line.
             Dim automin As Integer = dtauto.Select("Reg = '.NO-REG'").Length
             Dim sb As New StringBuilder
-            sb.AppendLine("PlanePlotter Log from " & My.Settings.maillocation & " for " & reportTime & " Times are UTC")
+            sb.AppendLine("PlanePlotter Log from " & My.Settings.maillocation & " for " & autoreportTime & " Times are UTC")
             sb.AppendLine("Location: " & My.Settings.maillocation & ", Author: " & My.Settings.mailname & ", Receiver:  " & My.Settings.receiver)
             sb.AppendLine()
             sb.AppendLine("Created with Alex Samples PlanePlotter Report Viewer " & progver)

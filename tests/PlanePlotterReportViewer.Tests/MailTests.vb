@@ -77,11 +77,17 @@ Public Class MailTests
 
     <Fact>
     Public Sub AutoMailMailsYesterdaysReportAtTheSendTime()
+        ' A report of another day is loaded; Send Mail after the AutoMail still carries its date.
+        Dim older = Root & "/pp_report-older.sqb"
+        MakeReport(older, New Object() {"4CA777;OLD7;EI-OLD", "A320", 0, "", 0, 0, 0, 0, Unix(Noon.AddDays(-2)), Unix(Noon.AddDays(-2))})
+        LoadReport(older)
         Settings.sendtime = Date.Now.AddSeconds(2)
         Ui.Run(Sub() Main.AutoCB1.Checked = True)
         Ui.WaitUntil(Function() Main.statuslab.Text.StartsWith("Mail Sent"))
         Dim mail = MailHolding("Total Flights: 4 Unique Hex: 4 Unknowns: 1")
         Assert.Contains("4CA123 EIN12A EI-ABC A320 ", mail)
+        Ui.Run(Sub() Main.sendMailBut.PerformClick())
+        Assert.Contains("4CA777 OLD7 EI-OLD", MailHolding("Subject: PlanePlotter Log from Dublin for " & Format(Noon.AddDays(-2), "dd/MM/yyyy")))
     End Sub
 
     <Fact>
