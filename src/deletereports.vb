@@ -358,15 +358,18 @@ Public Class deletereports
 
     ''' <summary>
     ''' The handlers are called with Nothing for sender and e, which they never read. They run one
-    ''' after another in this fixed order.
+    ''' after another in this fixed order, on the dialog's thread, as they read its boxes and show
+    ''' dialogs; what one throws ends the run and reaches RunWorkerCompleted as its error.
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 
-        If repCb.Checked = True Then DelSQBBut_Click(Nothing, Nothing)
-        If logcb.Checked = True Then DelLogBut_Click(Nothing, Nothing)
-        If multiCB.Checked = True Then DelMultiBut_Click(Nothing, Nothing)
-        If gsCB.Checked = True Then DelGSBut_Click(Nothing, Nothing)
-        If alertCB.Checked = True Then DelAlertBut_Click(Nothing, Nothing)
+        Invoke(New MethodInvoker(Sub()
+                                     If repCb.Checked = True Then DelSQBBut_Click(Nothing, Nothing)
+                                     If logcb.Checked = True Then DelLogBut_Click(Nothing, Nothing)
+                                     If multiCB.Checked = True Then DelMultiBut_Click(Nothing, Nothing)
+                                     If gsCB.Checked = True Then DelGSBut_Click(Nothing, Nothing)
+                                     If alertCB.Checked = True Then DelAlertBut_Click(Nothing, Nothing)
+                                 End Sub))
 
     End Sub
 
@@ -383,7 +386,11 @@ Public Class deletereports
 
         ProgressBar1.Value = 100
 
-        MessageBox.Show("Files have been removed", "Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.ToString)
+        Else
+            MessageBox.Show("Files have been removed", "Complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
 
     End Sub
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles OpenLogsBut.Click

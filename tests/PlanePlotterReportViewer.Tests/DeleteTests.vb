@@ -104,6 +104,26 @@ Public Class DeleteTests
     End Sub
 
     <Fact>
+    Public Sub AllInOneShowsWhatFailedOnTheFormsThread()
+        Ui.Run(Sub()
+                   Dialog.logcb.Checked = True
+                   Dialog.LogTextBox.Text = "x"
+                   Dialog.multiCB.Checked = True
+                   Dialog.MultiTextBox.Text = "x"
+               End Sub)
+        Ui.Answer("Yes")
+        Ui.Run(Sub() Dialog.AllInOneBut.PerformClick())
+        Dim boxes As New List(Of String)
+        Ui.WaitUntil(Function()
+                         boxes.AddRange(Ui.TakeBoxes())
+                         Return boxes.Count = 3
+                     End Function)
+        Assert.All(boxes.Skip(1), Sub(box) Assert.Contains("InvalidCastException", box))
+        Assert.DoesNotContain(boxes, Function(box) box.StartsWith(OffThread))
+        Assert.Equal(4, Left("multilat*.log").Length)
+    End Sub
+
+    <Fact>
     Public Sub AllInOneWithNothingTickedSaysSo()
         Ui.Run(Sub() Dialog.AllInOneBut.PerformClick())
         Assert.Equal({"Nothing to Delete?"}, Ui.TakeBoxes())

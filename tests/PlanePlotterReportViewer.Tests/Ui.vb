@@ -6,6 +6,8 @@ Imports System.Threading
 ''' message boxes they raise: with the next queued answer, else with the box's first button.
 ''' </summary>
 Public Module Ui
+    ''' <summary>Put before the text of a box that was shown from another thread than the forms'.</summary>
+    Public Const OffThread As String = "(off the forms' thread) "
     Private marshal As Control
     Private ReadOnly answers As New Queue(Of String)
     Private ReadOnly boxes As New List(Of String)
@@ -50,7 +52,7 @@ Public Module Ui
             End SyncLock
             Dim button = buttons.First(Function(b) b IsNot Nothing AndAlso (wanted Is Nothing OrElse b.Text.Replace("&", "") = wanted))
             SyncLock boxes
-                boxes.Add(CStr(box.GetType().GetField("msgbox_text", flags).GetValue(box)))
+                boxes.Add(If(box.InvokeRequired, OffThread, "") & CStr(box.GetType().GetField("msgbox_text", flags).GetValue(box)))
             End SyncLock
             button.PerformClick()
         Next
