@@ -342,7 +342,7 @@ Public Class Form1
                         If result = "" Then : result = "--------" : End If
                         myReader.Dispose()
                     Catch ex As SQLiteException
-                        MessageBox.Show("There was an error accessing your data. " & "DETAIL: " & ex.ToString)
+                        Invoke(New MethodInvoker(Sub() MessageBox.Show("There was an error accessing your data. " & "DETAIL: " & ex.ToString)))
                     End Try
                 End Using
                 sqliteConn.Close()
@@ -729,14 +729,16 @@ Public Class Form1
                         sqliteConn.Close()
 
                     Catch ex As SQLiteException
-                        MessageBox.Show("There was an error accessing your data. " & "DETAIL: " & ex.ToString)
+                        Invoke(New MethodInvoker(Sub() MessageBox.Show("There was an error accessing your data. " & "DETAIL: " & ex.ToString)))
                     End Try
 
                 End Using
             End Using
 
         Catch ex As Exception
-            MsgBox(progname & " currently busy please wait", MsgBoxStyle.Information, "System Busy")
+            ' The rows read before the error are dropped, so no part of the report is shown as if whole.
+            dt.Rows.Clear()
+            Invoke(New MethodInvoker(Sub() MsgBox(ex.ToString)))
 
         End Try
     End Sub

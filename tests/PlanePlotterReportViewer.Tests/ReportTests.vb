@@ -90,4 +90,13 @@ Public Class ReportTests
         Assert.Equal(Settings.intcolour, Ui.Run(Function() interested.DefaultCellStyle.BackColor))
         Assert.Equal(Settings.emercolour, Ui.Run(Function() interested.Cells("LastSquawk").Style.BackColor))
     End Sub
+
+    <Fact>
+    Public Sub FullLogShowsALoadErrorOnTheFormsThread()
+        Dim report = Root & "/pp_report-short.sqb"
+        MakeReport(report, New Object() {"4CA555;ABC", "A320", 0, "", 0, 0, 0, 0, Unix(Noon), Unix(Noon)})
+        LoadReport(report)
+        Dim box = Ui.TakeBoxes().Single()
+        Assert.False(box.StartsWith(OffThread), box)
+    End Sub
 End Class
