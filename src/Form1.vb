@@ -1240,6 +1240,7 @@ Public Class Form1
     End Sub
 
     Private Sub CopyToClipboardToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyToClipboardToolStripMenuItem.Click
+        If IsNothing(DataGridView1.CurrentRow) Then Exit Sub
         Dim hex As String = DataGridView1.CurrentRow.Cells("HexCode").Value.ToString
         My.Computer.Clipboard.SetText("Hex: " & hex & vbNewLine & "Reg: " & DataGridView1.CurrentRow.Cells("Reg").Value.ToString & vbNewLine &
 "Type: " & DataGridView1.CurrentRow.Cells("Type").Value.ToString & vbNewLine & "Callsign: " &
@@ -1514,7 +1515,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
     End Sub
 
     Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
-        If DataGridView1.RowCount >= 0 Then
+        If DataGridView1.RowCount > 0 Then
             ' The header text is used only for the menu caption. The filter itself uses
             ' DataPropertyName.
             Dim col As String = (DataGridView1.Columns(DataGridView1.CurrentCell.ColumnIndex).HeaderText)

@@ -99,4 +99,16 @@ Public Class ReportTests
         Dim box = Ui.TakeBoxes().Single()
         Assert.False(box.StartsWith(OffThread), box)
     End Sub
+
+    <Fact>
+    Public Sub GridClickAndCopyAfterALoadWithNoRowsDoNothing()
+        Dim report = Root & "/pp_report-none.sqb"
+        MakeReport(report, Flights()(5))
+        LoadReport(report)
+        Ui.Run(Sub()
+                   Raise(Main.DataGridView1, "OnClick", EventArgs.Empty)
+                   Main.CopyToClipboardToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.Equal("Total:0", Ui.Run(Function() Main.CountLab.Text))
+    End Sub
 End Class
