@@ -110,8 +110,8 @@ Public Class setup
 
             SmtpServer.UseDefaultCredentials = False
             SmtpServer.Credentials = New Net.NetworkCredential(UNameBox.Text.Trim, PassBox.Text.Trim)
-            ' PortBox must hold whole-number text. CInt throws otherwise, and the Catch below
-            ' handles only SmtpException.
+            ' PortBox must hold whole-number text. CInt throws otherwise, and the last Catch below
+            ' shows it.
             SmtpServer.Port = CInt(PortBox.Text)
 
             ' SSL and TLS both set the same EnableSsl flag, so the two choices behave the same
@@ -161,6 +161,8 @@ Public Class setup
             Else
                 MsgBox(ex.ToString)
             End If
+        Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
 
     End Sub

@@ -65,6 +65,10 @@ Public Class SetupTests
             Assert.Equal({messages(index)}, Ui.TakeBoxes())
             Ui.Run(Sub() fields(index).Text = values(index))
         Next
+        Ui.Run(Sub() Dialog.PortBox.Text = "x")
+        Ui.Run(Sub() Dialog.TestMailBut.PerformClick())
+        Assert.Contains("InvalidCastException", Ui.TakeBoxes().Single())
+        Ui.Run(Sub() Dialog.PortBox.Text = values(1))
         Ui.Run(Sub() Dialog.TestMailBut.PerformClick())
         Assert.Equal({"Mail Sent"}, Ui.TakeBoxes())
         Assert.Contains("Congratulations, Your EMail Settings Are Correct", MailTests.MailHolding("Ver 2.6  Test"))
