@@ -114,8 +114,9 @@ Public Class Form1
         If pplogs Is Nothing Then
             MsgBox("PlanePlotter Logs folder not found" & vbNewLine & "Please check Logs Folder is setup in PlanePlotter Options" & vbNewLine & "PlanePlotter Report Viewer will now exit", MsgBoxStyle.Exclamation, "Error")
             ' Form1_FormClosing asks nothing while pplogs is Nothing, so this exit goes through
-            ' without a prompt.
+            ' without a prompt. The rest of the load is skipped, as the form is already closed.
             Application.Exit()
+            Exit Sub
         End If
         bssqbcheck()
         dbcheck()

@@ -58,9 +58,10 @@ Public Class ProgramTests
     Public Sub WithoutALogsFolderItSaysSoAndClosesWithoutAsking()
         Dim home = IO.Path.Combine(Root, "no-logs-home")
         IO.Directory.CreateDirectory(home)
-        Using program = Run("mono", "PlanePlotterReportViewer.exe", home)
+        Using program = Run("mono", "PlanePlotterReportViewer.exe", home, output:=True)
             Xdotool("mousemove --window " & WindowNamed("^Error$") & " 193 80 click 1")
             Assert.True(program.WaitForExit(20000), "the program did not close")
+            Assert.DoesNotContain("Exception", program.StandardOutput.ReadToEnd())
         End Using
     End Sub
 
