@@ -1124,30 +1124,30 @@ Public Class Form1
         If ComboBox1.Text = "HexCode" Then
             ' LIKE with a trailing "%" is a prefix match, e.g. "34" matches FirstAlt "34000". This
             ' works on altitudes because every dt column is text.
-            PPData.Filter = "HexCode Like'" & Filter1.Text & "%'"
+            PPData.Filter = "HexCode Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "Callsign" Then
-            PPData.Filter = "Callsign Like'" & Filter1.Text & "%'"
+            PPData.Filter = "Callsign Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "Registration" Then
-            PPData.Filter = "Reg Like'" & Filter1.Text & "%'"
+            PPData.Filter = "Reg Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "Type" Then
-            PPData.Filter = "Type Like'" & Filter1.Text & "%'"
+            PPData.Filter = "Type Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "Operator" Then
-            PPData.Filter = "Op Like'" & Filter1.Text & "%'"
+            PPData.Filter = "Op Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "Route" Then
-            PPData.Filter = "Route Like'" & Filter1.Text & "%'"
+            PPData.Filter = "Route Like'" & Filter1.Text.Replace("'", "''") & "%'"
 
         ElseIf ComboBox1.Text = "First Alt" Then
-            PPData.Filter = "FirstAlt Like'" & Filter1.Text & "%'"
+            PPData.Filter = "FirstAlt Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "Last Alt" Then
-            PPData.Filter = "LastAlt Like'" & Filter1.Text & "%'"
+            PPData.Filter = "LastAlt Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "First Squawk" Then
-            PPData.Filter = "FirstSquawk Like'" & Filter1.Text & "%'"
+            PPData.Filter = "FirstSquawk Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "Last Squawk" Then
-            PPData.Filter = "LastSquawk Like'" & Filter1.Text & "%'"
+            PPData.Filter = "LastSquawk Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "First Time" Then
-            PPData.Filter = "FirstTime Like'" & Filter1.Text & "%'"
+            PPData.Filter = "FirstTime Like'" & Filter1.Text.Replace("'", "''") & "%'"
         ElseIf ComboBox1.Text = "Last Time" Then
-            PPData.Filter = "LastTime Like'" & Filter1.Text & "%'"
+            PPData.Filter = "LastTime Like'" & Filter1.Text.Replace("'", "''") & "%'"
         End If
         If Filter1.Text.Length > 0 Then
             FilterBut.BackColor = My.Settings.intcolour
@@ -1512,7 +1512,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
         Dim val As String = (DataGridView1.CurrentCell.Value.ToString)
         ' This is an exact match on the current cell's value, using the bound column name rather
         ' than the header text.
-        PPData.Filter = col & " = '" & val & "'"
+        PPData.Filter = col & " = '" & val.Replace("'", "''") & "'"
     End Sub
 
     Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
