@@ -1298,9 +1298,9 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
                             Dim Op As String = ""
                             If hex(2).Length = 0 Then : Reg = "--------"
                             Else : Reg = hex(2)
-                                ' Op is filled only when IncOps is ticked on the form. The mailed
-                                ' Operator column follows AMOp, so it is blank unless both are on.
-                                If IncOps.Checked = True Then : Op = GetOp(hexcode) : End If
+                                ' Op is filled only when AMOp is set, as the mailed Operator column
+                                ' follows AMOp.
+                                If My.Settings.AMOp = True Then : Op = GetOp(hexcode) : End If
                             End If
                             Dim type As String
                             If myReader("type").ToString.Length = 0 Then : type = "----"
@@ -1371,7 +1371,9 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
                 ReScan("Auto")
             End If
         Catch ex As Exception
-            MsgBox(progname & " currently busy please wait", MsgBoxStyle.Information, "System Busy")
+            ' The rows read before the error are dropped, so no part of the report is mailed as if whole.
+            dtauto.Rows.Clear()
+            Invoke(New MethodInvoker(Sub() MsgBox(ex.ToString)))
         End Try
     End Sub
 
