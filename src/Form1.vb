@@ -263,16 +263,16 @@ Public Class Form1
             If tempDouble < 1024 Then
                 size = tempDouble
 
-            ElseIf tempDouble > 1024 AndAlso tempDouble < 1048576 Then
+            ElseIf tempDouble >= 1024 AndAlso tempDouble < 1048576 Then
                 size = Math.Round(tempDouble / 1024, 2)
                 rtn = "KB"
-            ElseIf tempDouble > 1048576 AndAlso tempDouble < 1073741824 Then
+            ElseIf tempDouble >= 1048576 AndAlso tempDouble < 1073741824 Then
                 size = Math.Round(tempDouble / 1048576, 2)
                 rtn = "MB"
-            ElseIf tempDouble > 1073741824 AndAlso tempDouble < 1099511627776 Then
+            ElseIf tempDouble >= 1073741824 AndAlso tempDouble < 1099511627776 Then
                 size = Math.Round(tempDouble / 1073741824, 2)
                 rtn = "GB"
-            ElseIf tempDouble > 1099511627776 Then
+            ElseIf tempDouble >= 1099511627776 Then
                 size = Math.Round(tempDouble / 1099511627776, 2)
                 rtn = "TB"
             End If
@@ -375,6 +375,7 @@ Public Class Form1
                         myReader.Dispose()
                     Catch ex As SQLiteException
                         MessageBox.Show("There was an error accessing your data. " & "DETAIL: " & ex.ToString)
+                        result = "--------"
                     End Try
                 End Using
                 sqliteConn.Close()
@@ -823,9 +824,9 @@ Public Class Form1
             EmerCB.BackColor = DefaultBackColor
             If My.Settings.FirstLastTimes = True Then
                 ' The count sets the progress bar maximum for the load that follows.
-                count = comms.GetTotalRecord("SELECT COUNT (*) FROM PPreport WHERE flightid NOT LIKE '?' and flightid NOT LIKE 'XX%' and firsttime <> lasttime", LogDB)
+                count = comms.GetTotalRecord("SELECT COUNT (*) FROM PPreport WHERE flightid NOT LIKE '%?%' and flightid NOT LIKE 'XX%' and firsttime <> lasttime", LogDB)
             Else
-                count = comms.GetTotalRecord("SELECT COUNT (*) FROM PPreport WHERE flightid NOT LIKE '?' and flightid NOT LIKE 'XX%'", LogDB)
+                count = comms.GetTotalRecord("SELECT COUNT (*) FROM PPreport WHERE flightid NOT LIKE '%?%' and flightid NOT LIKE 'XX%'", LogDB)
             End If
             Me.Cursor() = Cursors.WaitCursor
             dt.Rows.Clear()

@@ -341,6 +341,8 @@ Public Class deletereports
 
             'Progress bar in background
             Try
+                ' A finished run left the bar Continuous, so the marquee is set again.
+                ProgressBar1.Style = ProgressBarStyle.Marquee
                 ProgressBar1.MarqueeAnimationSpeed = 50
                 ' RunWorkerAsync throws InvalidOperationException if the worker is still busy from
                 ' an earlier run, and the Catch shows it.
