@@ -1121,34 +1121,36 @@ Public Class Form1
     End Sub
 
     Private Sub HexFilter_TextChanged(sender As Object, e As EventArgs) Handles Filter1.TextChanged
+        ' An apostrophe is doubled, so the text stays one quoted value in the filter expression.
+        Dim filtertext As String = Filter1.Text.Replace("'", "''")
 
         If ComboBox1.Text = "HexCode" Then
             ' LIKE with a trailing "%" is a prefix match, e.g. "34" matches FirstAlt "34000". This
             ' works on altitudes because every dt column is text.
-            PPData.Filter = "HexCode Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "HexCode Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "Callsign" Then
-            PPData.Filter = "Callsign Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "Callsign Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "Registration" Then
-            PPData.Filter = "Reg Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "Reg Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "Type" Then
-            PPData.Filter = "Type Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "Type Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "Operator" Then
-            PPData.Filter = "Op Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "Op Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "Route" Then
-            PPData.Filter = "Route Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "Route Like'" & filtertext & "%'"
 
         ElseIf ComboBox1.Text = "First Alt" Then
-            PPData.Filter = "FirstAlt Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "FirstAlt Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "Last Alt" Then
-            PPData.Filter = "LastAlt Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "LastAlt Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "First Squawk" Then
-            PPData.Filter = "FirstSquawk Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "FirstSquawk Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "Last Squawk" Then
-            PPData.Filter = "LastSquawk Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "LastSquawk Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "First Time" Then
-            PPData.Filter = "FirstTime Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "FirstTime Like'" & filtertext & "%'"
         ElseIf ComboBox1.Text = "Last Time" Then
-            PPData.Filter = "LastTime Like'" & Filter1.Text.Replace("'", "''") & "%'"
+            PPData.Filter = "LastTime Like'" & filtertext & "%'"
         End If
         If Filter1.Text.Length > 0 Then
             FilterBut.BackColor = My.Settings.intcolour
