@@ -283,16 +283,15 @@ Public Class Form1
     End Sub
 
     Private Function GetDate(ByVal query As String, ByVal path As String) As Integer
-        Dim result As String = ""
+        Dim result As String = "0"
         Using sqliteConn As New SQLiteConnection("Data Source=" & path & ";")
             Using sqliteCmd As New SQLiteCommand(query, sqliteConn)
                 sqliteConn.Open()
                 Try
                     Dim myReader As SQLiteDataReader = sqliteCmd.ExecuteReader()
-                    myReader.Read()
                     ' The query must return a column named lasttime, because the value is read by
-                    ' that name.
-                    result = myReader("lasttime").ToString()
+                    ' that name. An empty table or a failed query leaves 0.
+                    If myReader.Read() Then result = myReader("lasttime").ToString()
                 Catch ex As SQLiteException
                     MessageBox.Show("There was an error accessing your data. " & "DETAIL: " & ex.ToString)
                 End Try
