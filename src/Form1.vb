@@ -605,6 +605,9 @@ Public Class Form1
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Try
+            ' This runs once FullLogBut_Click has ended, after its own Cursors.Default, so the wait
+            ' cursor shows until RunWorkerCompleted.
+            Invoke(New MethodInvoker(Sub() Me.Cursor() = Cursors.WaitCursor))
             Dim arg As String = e.Argument.ToString()
             Dim read As Integer = 0
             If arg = "All" Then
@@ -827,7 +830,6 @@ Public Class Form1
             Else
                 count = comms.GetTotalRecord("SELECT COUNT (*) FROM PPreport WHERE flightid NOT LIKE '%?%' and flightid NOT LIKE 'XX%'", LogDB)
             End If
-            Me.Cursor() = Cursors.WaitCursor
             dt.Rows.Clear()
             DataGridView1.DataSource = Nothing
             ProgressBar1.Value = 0

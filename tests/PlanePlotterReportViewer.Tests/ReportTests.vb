@@ -39,7 +39,15 @@ Public Class ReportTests
 
     <Fact>
     Public Sub FullLogListsTheReportDaysFlights()
+        Dim shown As New List(Of Cursor)
+        Dim record As ComponentModel.ProgressChangedEventHandler = Sub(sender, e) shown.Add(Main.Cursor)
+        Ui.Run(Sub() AddHandler Main.BackgroundWorker1.ProgressChanged, record)
         LoadReport()
+        Ui.Run(Sub() RemoveHandler Main.BackgroundWorker1.ProgressChanged, record)
+        ' The wait cursor shows while the rows are read, and goes when the load ends.
+        Assert.NotEmpty(shown)
+        Assert.All(shown, Sub(c) Assert.Equal(Cursors.WaitCursor, c))
+        Assert.Equal(Cursors.Default, Ui.Run(Function() Main.Cursor))
         Dim rows = App.Rows()
         Assert.Equal({"4CA123", "400AAA", "4CA999", "3C1234"}.OrderBy(Function(h) h), rows.Select(Function(r) r("HexCode")).OrderBy(Function(h) h))
         Dim baw = rows.Single(Function(r) r("HexCode") = "400AAA")
