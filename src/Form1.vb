@@ -833,8 +833,7 @@ Public Class Form1
             dt.Rows.Clear()
             DataGridView1.DataSource = Nothing
             ProgressBar1.Value = 0
-            ' count must be set by FullLogBut_Click before the worker starts. The bar advances
-            ' once per row read, not once per row kept.
+            ' The bar advances once per row read, not once per row kept.
             ProgressBar1.Maximum = count
             BackgroundWorker1.RunWorkerAsync("All")
             Me.Cursor() = Cursors.Default
