@@ -103,10 +103,10 @@ Public Class setup
             Exit Sub
         End If
 
+        ' Both are disposed in the Finally, whether the test mail is sent or not.
+        Dim SmtpServer As New SmtpClient
+        Dim mail As New MailMessage
         Try
-
-            Dim SmtpServer As New SmtpClient
-            Dim mail As New MailMessage
 
             SmtpServer.UseDefaultCredentials = False
             SmtpServer.Credentials = New Net.NetworkCredential(UNameBox.Text.Trim, PassBox.Text.Trim)
@@ -163,6 +163,9 @@ Public Class setup
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            mail.Dispose()
+            SmtpServer.Dispose()
         End Try
 
     End Sub
