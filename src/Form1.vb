@@ -1005,7 +1005,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub MailSetupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetupToolStripMenuItem.Click
+    Private Sub SetupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetupToolStripMenuItem.Click
         setup.ShowDialog()
 
     End Sub
@@ -1022,7 +1022,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub RepCountLab_Click(sender As Object, e As EventArgs) Handles RepCountBut.Click
+    Private Sub RepCountBut_Click(sender As Object, e As EventArgs) Handles RepCountBut.Click
         deletereports.ShowDialog()
     End Sub
 
@@ -1120,7 +1120,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub HexFilter_TextChanged(sender As Object, e As EventArgs) Handles Filter1.TextChanged
+    Private Sub Filter1_TextChanged(sender As Object, e As EventArgs) Handles Filter1.TextChanged
         ' An apostrophe is doubled, so the text stays one quoted value in the filter expression.
         Dim filtertext As String = Filter1.Text.Replace("'", "''")
 
@@ -1179,7 +1179,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles FilterBut.Click
+    Private Sub FilterBut_Click(sender As Object, e As EventArgs) Handles FilterBut.Click
         If FilterBox.Visible Then
             FilterBox.Visible = False
             FilterBut.BackColor = My.Settings.WinBack

@@ -72,7 +72,7 @@ Public Class setup
         PassBox.UseSystemPasswordChar = Not CheckBox1.Checked
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles TestMailBut.Click
+    Private Sub TestMailBut_Click(sender As Object, e As EventArgs) Handles TestMailBut.Click
         ' Nothing as an Integer is 0, so this is an empty-field test. Text of only spaces passes.
         If SMTPBox.Text.Length = Nothing Then
             MsgBox("Please enter SMTP Server Details", vbInformation, "Enter Details")
@@ -193,7 +193,7 @@ Public Class setup
     ''' <summary>
     ''' Receiver and Bcc are stored untrimmed, unlike the other text fields.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles SaveBut.Click
+    Private Sub SaveBut_Click(sender As Object, e As EventArgs) Handles SaveBut.Click
         My.Settings.mailserver = SMTPBox.Text.Trim
         My.Settings.mailport = PortBox.Text.Trim
         My.Settings.mailssl = ComboBox2.Text.Trim
@@ -410,7 +410,7 @@ Public Class setup
         End If
     End Sub
 
-    Private Sub IntPanel_Click(sender As Object, e As EventArgs) Handles IntBack.Click
+    Private Sub IntBack_Click(sender As Object, e As EventArgs) Handles IntBack.Click
         If ColorDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             IntBack.BackColor = ColorDialog1.Color
             My.Settings.intcolour = ColorDialog1.Color
@@ -423,7 +423,7 @@ Public Class setup
         End If
     End Sub
 
-    Private Sub EmerPanel_Click(sender As Object, e As EventArgs) Handles EmerBack.Click
+    Private Sub EmerBack_Click(sender As Object, e As EventArgs) Handles EmerBack.Click
         If ColorDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             EmerBack.BackColor = ColorDialog1.Color
             My.Settings.emercolour = ColorDialog1.Color

@@ -96,7 +96,7 @@ Public Class deletereports
     ''' CInt throws on empty or non-numeric text. Values assigned before the failing box stay in
     ''' My.Settings in memory but are not written by Save.
     ''' </summary>
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles SaveBut.Click
+    Private Sub SaveBut_Click(sender As Object, e As EventArgs) Handles SaveBut.Click
         My.Settings.delsqb = CInt(RepTextBox.Text)
         My.Settings.dellog = CInt(LogTextBox.Text)
         My.Settings.delmulti = CInt(MultiTextBox.Text)
@@ -297,7 +297,7 @@ Public Class deletereports
         End If
     End Sub
 
-    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles AllInOneBut.Click
+    Private Sub AllInOneBut_Click(sender As Object, e As EventArgs) Handles AllInOneBut.Click
 
         mess = False
         Dim result As DialogResult
@@ -395,7 +395,7 @@ Public Class deletereports
         End If
 
     End Sub
-    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles OpenLogsBut.Click
+    Private Sub OpenLogsBut_Click(sender As Object, e As EventArgs) Handles OpenLogsBut.Click
         ' Opens the folder in the shell.
         MonoShell.Open(LogDirectory)
     End Sub
@@ -430,13 +430,13 @@ Public Class deletereports
         Close()
     End Sub
 
-    Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' "Reports" is relative, so it resolves against the current working directory, not the
         ' executable's folder.
         MonoShell.Open("Reports")
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Dim result = MessageBox.Show("Remove all PPLVLog-*.txt and PPLog-*.txt files older than " & TextBox6.Text & " Day(s)", "Delete Files?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = DialogResult.Yes Then
