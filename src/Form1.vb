@@ -22,7 +22,7 @@ Public Class Form1
     Public bssqb As Boolean
     Public Shared pplogs As String
     Public Shared sqbloc As String
-    Public Shared LogFiles As String
+    Public Shared PassPhrase As String
     Dim NORegCount As Integer
     Dim dt As New DataTable
     Dim dtauto As New DataTable
@@ -123,7 +123,7 @@ Public Class Form1
         ' SetViews needs the Op and Route designer columns, so it runs after InitializeComponent
         ' and before any data is bound.
         SetViews()
-        LogFiles = "PlanePlotter Report Viewer"
+        PassPhrase = "PlanePlotter Report Viewer"
         comms.LogDirectory = pplogs
         If My.Settings.mailsend = True Then
             setup.AutoCB2.Checked = True
@@ -251,32 +251,32 @@ Public Class Form1
     Sub GetSize()
         Dim file As String
         Dim size As Decimal
-        Dim rtn As String
+        Dim unit As String
 
         Try
             file = LogDB
             ' Example: 1536 bytes is at least 1024 and below 1048576, so it shows as "Size: 1.5
             ' KB". 5242880 bytes shows as "Size: 5 MB".
-            Dim tempDouble As Long = Long.Parse(My.Computer.FileSystem.GetFileInfo(file).Length)
+            Dim bytes As Long = Long.Parse(My.Computer.FileSystem.GetFileInfo(file).Length)
 
-            rtn = "B"
-            If tempDouble < 1024 Then
-                size = tempDouble
+            unit = "B"
+            If bytes < 1024 Then
+                size = bytes
 
-            ElseIf tempDouble >= 1024 AndAlso tempDouble < 1048576 Then
-                size = Math.Round(tempDouble / 1024, 2)
-                rtn = "KB"
-            ElseIf tempDouble >= 1048576 AndAlso tempDouble < 1073741824 Then
-                size = Math.Round(tempDouble / 1048576, 2)
-                rtn = "MB"
-            ElseIf tempDouble >= 1073741824 AndAlso tempDouble < 1099511627776 Then
-                size = Math.Round(tempDouble / 1073741824, 2)
-                rtn = "GB"
-            ElseIf tempDouble >= 1099511627776 Then
-                size = Math.Round(tempDouble / 1099511627776, 2)
-                rtn = "TB"
+            ElseIf bytes >= 1024 AndAlso bytes < 1048576 Then
+                size = Math.Round(bytes / 1024, 2)
+                unit = "KB"
+            ElseIf bytes >= 1048576 AndAlso bytes < 1073741824 Then
+                size = Math.Round(bytes / 1048576, 2)
+                unit = "MB"
+            ElseIf bytes >= 1073741824 AndAlso bytes < 1099511627776 Then
+                size = Math.Round(bytes / 1073741824, 2)
+                unit = "GB"
+            ElseIf bytes >= 1099511627776 Then
+                size = Math.Round(bytes / 1099511627776, 2)
+                unit = "TB"
             End If
-            Label1.Text = "Size: " & size.ToString & " " & rtn
+            Label1.Text = "Size: " & size.ToString & " " & unit
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -322,7 +322,7 @@ Public Class Form1
         End If
     End Sub
 
-    Function GetOp(ByVal query As String) As String
+    Function GetOp(ByVal hexcode As String) As String
         Dim result As String = ""
 
         ' A SQLiteException shows a message and returns whatever result holds. Any other exception
@@ -330,7 +330,7 @@ Public Class Form1
         Try
             Using sqliteConn As New SQLiteConnection("Data Source=" & sqbloc & ";")
                 Using sqliteCmd As New SQLiteCommand("SELECT RegisteredOwners from Aircraft where ModeS = @ModeS", sqliteConn)
-                    sqliteCmd.Parameters.AddWithValue("@ModeS", query)
+                    sqliteCmd.Parameters.AddWithValue("@ModeS", hexcode)
                     sqliteConn.Open()
                     Try
                         Dim myReader As SQLiteDataReader = sqliteCmd.ExecuteReader()
@@ -355,12 +355,12 @@ Public Class Form1
         End Try
     End Function
 
-    Function GetReg(ByVal query As String) As String
+    Function GetReg(ByVal hexcode As String) As String
         Dim result As String = ""
         Try
             Using sqliteConn As New SQLiteConnection("Data Source=" & sqbloc & ";")
                 Using sqliteCmd As New SQLiteCommand("SELECT Registration from Aircraft where ModeS = @ModeS", sqliteConn)
-                    sqliteCmd.Parameters.AddWithValue("@ModeS", query)
+                    sqliteCmd.Parameters.AddWithValue("@ModeS", hexcode)
                     sqliteConn.Open()
                     Try
                         Dim myReader As SQLiteDataReader = sqliteCmd.ExecuteReader()
@@ -387,12 +387,12 @@ Public Class Form1
         End Try
     End Function
 
-    Function GetType1(ByVal query As String) As String
+    Function GetICAOType(ByVal hexcode As String) As String
         Dim result As String = ""
         Try
             Using sqliteConn As New SQLiteConnection("Data Source=" & sqbloc & ";")
                 Using sqliteCmd As New SQLiteCommand("SELECT ICAOTypeCode from Aircraft where ModeS = @ModeS", sqliteConn)
-                    sqliteCmd.Parameters.AddWithValue("@ModeS", query)
+                    sqliteCmd.Parameters.AddWithValue("@ModeS", hexcode)
                     sqliteConn.Open()
                     Try
                         Dim myReader As SQLiteDataReader = sqliteCmd.ExecuteReader()
@@ -632,11 +632,11 @@ Public Class Form1
                                 Exit While
                             End If
                             ' flightid holds fields separated by ";": hex code, callsign,
-                            ' registration. For example "AAAAAA;CALL1;REG1" gives hex(0) "AAAAAA"
-                            ' and hex(2) "REG1". A value with fewer than three fields makes hex(2)
-                            ' throw, and the outer Catch handles it.
-                            Dim hex() As String = myReader("flightid").ToString.Split(CChar(";"))
-                            Dim hexcode As String = hex(0)
+                            ' registration. For example "AAAAAA;CALL1;REG1" gives fields(0)
+                            ' "AAAAAA" and fields(2) "REG1". A value with fewer than three fields
+                            ' makes fields(2) throw, and the outer Catch handles it.
+                            Dim fields() As String = myReader("flightid").ToString.Split(CChar(";"))
+                            Dim hexcode As String = fields(0)
                             Dim flsq = CInt(myReader("firstsquawk").ToString())
                             ' The squawk is stored as an integer and loses leading zeros. This
                             ' restores four digits, e.g. 21 becomes "0021" and 7700 stays "7700".
@@ -649,14 +649,14 @@ Public Class Form1
                             Dim callsign As String
                             ' A callsign made only of "@" characters is shown as a missing
                             ' callsign.
-                            If hex(1).Length = 0 Or hex(1).ToString = "@@@@@@@@" Then : callsign = "--------"
+                            If fields(1).Length = 0 Or fields(1).ToString = "@@@@@@@@" Then : callsign = "--------"
                             Else
-                                callsign = hex(1)
+                                callsign = fields(1)
                             End If
                             Dim Reg As String
                             Dim Op As String = ""
-                            If hex(2).Length = 0 Then : Reg = "--------"
-                            Else : Reg = hex(2)
+                            If fields(2).Length = 0 Then : Reg = "--------"
+                            Else : Reg = fields(2)
                                 ' The operator lookup is done only for rows that have a
                                 ' registration, and only while IncOps is ticked. Otherwise Op
                                 ' stays empty.
@@ -1285,22 +1285,22 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
                                 Exit While
                             End If
 
-                            Dim hex() As String = myReader("flightid").ToString.Split(CChar(";"))
-                            Dim hexcode As String = hex(0)
+                            Dim fields() As String = myReader("flightid").ToString.Split(CChar(";"))
+                            Dim hexcode As String = fields(0)
                             Dim flsq = CInt(myReader("firstsquawk").ToString())
                             Dim firstsquawk As String = Microsoft.VisualBasic.Right("0000" & flsq.ToString, 4)
                             Dim llsq = CInt(myReader("lastsquawk").ToString())
                             Dim lastsquawk As String = Microsoft.VisualBasic.Right("0000" & llsq.ToString, 4)
 
                             Dim callsign As String
-                            If hex(1).Length = 0 Or hex(1).ToString = "@@@@@@@@" Then : callsign = "--------"
+                            If fields(1).Length = 0 Or fields(1).ToString = "@@@@@@@@" Then : callsign = "--------"
                             Else
-                                callsign = hex(1)
+                                callsign = fields(1)
                             End If
                             Dim Reg As String
                             Dim Op As String = ""
-                            If hex(2).Length = 0 Then : Reg = "--------"
-                            Else : Reg = hex(2)
+                            If fields(2).Length = 0 Then : Reg = "--------"
+                            Else : Reg = fields(2)
                                 ' Op is filled only when AMOp is set, as the mailed Operator column
                                 ' follows AMOp.
                                 If My.Settings.AMOp = True Then : Op = GetOp(hexcode) : End If
@@ -1388,7 +1388,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
             'calculate the unique hexcodes
             Dim autohex As Integer = dtauto.DefaultView.ToTable(True, "HexCode").Rows.Count
             ' ".NO-REG" rows are reported as "Unknowns" in the mail summary line.
-            Dim automin As Integer = dtauto.Select("Reg = '.NO-REG'").Length
+            Dim autonoreg As Integer = dtauto.Select("Reg = '.NO-REG'").Length
             Dim sb As New StringBuilder
             sb.AppendLine("PlanePlotter Log from " & My.Settings.maillocation & " for " & autoreportTime & " Times are UTC")
             sb.AppendLine("Location: " & My.Settings.maillocation & ", Author: " & My.Settings.mailname & ", Receiver:  " & My.Settings.receiver)
@@ -1396,7 +1396,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
             sb.AppendLine("Created with Alex Samples PlanePlotter Report Viewer " & progver)
             sb.AppendLine("Download From: http://www.viewer-author.example/planeplotter/ppreportviewer.php")
             sb.AppendLine()
-            sb.AppendLine("Total Flights: " & autocount & " Unique Hex: " & autohex & " Unknowns: " & automin)
+            sb.AppendLine("Total Flights: " & autocount & " Unique Hex: " & autohex & " Unknowns: " & autonoreg)
             sb.AppendLine("-----------------------------------")
             sb.AppendLine()
             sb.Append("HexCode  Callsign  Reg  Type  ")
@@ -1559,7 +1559,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
                             ' Callsign, Reg in that order. Reordering the columns in dtbuild
                             ' changes which column this writes.
                             dt.Rows(n).Item(2) = reg
-                            type = GetType1(hexcode)
+                            type = GetICAOType(hexcode)
                             dt.Rows(n)("Type") = type
                         Else : dt.Rows(n).Item(2) = ".NO-REG"
                         End If
@@ -1583,7 +1583,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
                         reg = GetReg(hexcode)
                         If reg <> "--------" Then
                             dtauto.Rows(n).Item(2) = reg
-                            type = GetType1(hexcode)
+                            type = GetICAOType(hexcode)
                             dtauto.Rows(n)("Type") = type
                         Else : dtauto.Rows(n).Item(2) = ".NO-REG"
                         End If

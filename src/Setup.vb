@@ -260,15 +260,15 @@ Public Class setup
     End Sub
 
     ''' <summary>
-    ''' The key and IV both come from Form1.LogFiles with a fixed salt. The 32 key bytes are taken
-    ''' before the 16 IV bytes, and Decrypt must read them in the same order. If LogFiles changes,
-    ''' stored passwords no longer decrypt.
+    ''' The key and IV both come from Form1.PassPhrase with a fixed salt. The 32 key bytes are
+    ''' taken before the 16 IV bytes, and Decrypt must read them in the same order. If PassPhrase
+    ''' changes, stored passwords no longer decrypt.
     ''' </summary>
-    Shared Function Encrypt(ByVal A As String) As String
-        Dim passphrase As String = Form1.LogFiles
+    Shared Function Encrypt(ByVal plainText As String) As String
+        Dim passphrase As String = Form1.PassPhrase
         ' UTF-16 input, so a 5-character password is 10 bytes. With the default padding it becomes
         ' one 16-byte block, which is 24 Base64 characters.
-        Dim resultBytes As Byte() = System.Text.Encoding.Unicode.GetBytes(A)
+        Dim plainBytes As Byte() = System.Text.Encoding.Unicode.GetBytes(plainText)
         Using aes = System.Security.Cryptography.Aes.Create()
             Dim rfc = New System.Security.Cryptography.Rfc2898DeriveBytes(passphrase,
     New Byte() {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13})
@@ -277,24 +277,23 @@ Public Class setup
             Using ms = New System.IO.MemoryStream()
                 Using cs = New System.Security.Cryptography.CryptoStream(ms, aes.CreateEncryptor(),
     System.Security.Cryptography.CryptoStreamMode.Write)
-                    cs.Write(resultBytes, 0, resultBytes.Length)
+                    cs.Write(plainBytes, 0, plainBytes.Length)
                     ' Closing flushes the final padded block. Reading ms before this would lose
                     ' the last block.
                     cs.Close()
                 End Using
-                A = Convert.ToBase64String(ms.ToArray())
+                Return Convert.ToBase64String(ms.ToArray())
             End Using
         End Using
-        Return A
     End Function
 
     ''' <summary>
-    ''' A must be Base64 text produced by Encrypt with the same Form1.LogFiles. Other input throws a
-    ''' FormatException or CryptographicException.
+    ''' cipherText must be Base64 text produced by Encrypt with the same Form1.PassPhrase. Other
+    ''' input throws a FormatException or CryptographicException.
     ''' </summary>
-    Shared Function Decrypt(ByVal A As String) As String
-        Dim passphrase As String = Form1.LogFiles
-        Dim cipherbytes As Byte() = Convert.FromBase64String(A)
+    Shared Function Decrypt(ByVal cipherText As String) As String
+        Dim passphrase As String = Form1.PassPhrase
+        Dim cipherbytes As Byte() = Convert.FromBase64String(cipherText)
         Using aes = System.Security.Cryptography.Aes.Create()
             Dim rfc = New System.Security.Cryptography.Rfc2898DeriveBytes(passphrase,
     New Byte() {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13})
@@ -306,10 +305,9 @@ Public Class setup
                     cs.Write(cipherbytes, 0, cipherbytes.Length)
                     cs.Close()
                 End Using
-                A = System.Text.Encoding.Unicode.GetString(ms.ToArray())
+                Return System.Text.Encoding.Unicode.GetString(ms.ToArray())
             End Using
         End Using
-        Return A
     End Function
 
     Private Sub AMOp_CheckedChanged(sender As Object, e As EventArgs) Handles AMOp.CheckedChanged
