@@ -4,7 +4,6 @@ Imports System.Data.SQLite
 Imports System.IO
 Imports System.Text
 Imports System.Net.Mail
-Imports PlanePlotter_Report_Viewer.Form1
 Imports DataGridViewAutoFilter
 
 Public Class Form1
@@ -80,7 +79,7 @@ Public Class Form1
             gb.ForeColor = My.Settings.WinText
             gb.BackColor = My.Settings.WinBack
         Next
-        BackColor() = My.Settings.WinBack
+        BackColor = My.Settings.WinBack
         ' comms.getcounts must already have run, so Form1_Load calls setcolours after it. The
         ' button is highlighted when either the sqb count or the log count exceeds filealertdays.
         If My.Settings.filealert = True And (comms.reportsqbcount > My.Settings.filealertdays Or comms.reportlogcount > My.Settings.filealertdays) Then
@@ -249,15 +248,13 @@ Public Class Form1
     End Sub
 
     Sub GetSize()
-        Dim file As String
         Dim size As Decimal
         Dim unit As String
 
         Try
-            file = LogDB
             ' Example: 1536 bytes is at least 1024 and below 1048576, so it shows as "Size: 1.5
             ' KB". 5242880 bytes shows as "Size: 5 MB".
-            Dim bytes As Long = Long.Parse(My.Computer.FileSystem.GetFileInfo(file).Length)
+            Dim bytes As Long = My.Computer.FileSystem.GetFileInfo(LogDB).Length
 
             unit = "B"
             If bytes < 1024 Then
@@ -298,7 +295,7 @@ Public Class Form1
                 sqliteConn.Close()
             End Using
         End Using
-        Return result.ToString()
+        Return result
     End Function
 
     Private Sub SetViews()
@@ -336,7 +333,6 @@ Public Class Form1
                         Dim myReader As SQLiteDataReader = sqliteCmd.ExecuteReader()
                         myReader.Read()
                         result = myReader("RegisteredOwners").ToString()
-                        result = myReader("RegisteredOwners").ToString
                         ' Blank operators are shown as eight dashes, the same placeholder used for
                         ' a missing registration or callsign.
                         If result = "" Then : result = "--------" : End If
@@ -349,9 +345,7 @@ Public Class Form1
                 Return result
             End Using
         Catch
-            Dim myop As String
-            myop = "--------"
-            Return myop
+            Return "--------"
         End Try
     End Function
 
@@ -366,7 +360,6 @@ Public Class Form1
                         Dim myReader As SQLiteDataReader = sqliteCmd.ExecuteReader()
                         myReader.Read()
                         result = myReader("Registration").ToString()
-                        result = myReader("Registration").ToString
                         ' An empty registration and a stored ".NO-REG" both come back as
                         ' ".NO-REG". The NO-REG filter, the counts and ReScan all key on that
                         ' exact string.
@@ -381,9 +374,7 @@ Public Class Form1
                 Return result
             End Using
         Catch
-            Dim myreg As String
-            myreg = "--------"
-            Return myreg
+            Return "--------"
         End Try
     End Function
 
@@ -398,7 +389,6 @@ Public Class Form1
                         Dim myReader As SQLiteDataReader = sqliteCmd.ExecuteReader()
                         myReader.Read()
                         result = myReader("ICAOTypeCode").ToString()
-                        result = myReader("ICAOTypeCode").ToString
                         ' An unknown type gets four dashes, matching the placeholder used when the
                         ' report row has no type.
                         If result = "" Then : result = "----" : End If
@@ -412,9 +402,7 @@ Public Class Form1
                 Return result
             End Using
         Catch
-            Dim mytype As String
-            mytype = "----"
-            Return mytype
+            Return "----"
         End Try
     End Function
 
@@ -475,14 +463,14 @@ Public Class Form1
     End Sub
 
     Private Sub GetLogBut_Click(sender As Object, e As EventArgs) Handles GetLogBut.Click
-        OpenFileDialog1.InitialDirectory = (comms.LogDirectory)
+        OpenFileDialog1.InitialDirectory = comms.LogDirectory
         OpenFileDialog1.Title = "Select a pp_report File"
         ' The suggested name is the report for the day before today, in the form
         ' pp_reportyyyyMMdd00.sqb.
         OpenFileDialog1.FileName = "pp_report" & Format(Now.AddDays(-1), "yyyyMMdd") & "00.sqb"
 
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            DBPathBox.Text = (OpenFileDialog1.FileName)
+            DBPathBox.Text = OpenFileDialog1.FileName
 
             ' DBPathBox is filled before validation, so a rejected choice must clear it again.
             If OpenFileDialog1.FileName.Contains("pp_report") And OpenFileDialog1.FileName.Contains(".sqb") Then
@@ -607,7 +595,7 @@ Public Class Form1
         Try
             ' This runs once FullLogBut_Click has ended, after its own Cursors.Default, so the wait
             ' cursor shows until RunWorkerCompleted.
-            Invoke(New MethodInvoker(Sub() Me.Cursor() = Cursors.WaitCursor))
+            Invoke(New MethodInvoker(Sub() Me.Cursor = Cursors.WaitCursor))
             Dim arg As String = e.Argument.ToString()
             Dim read As Integer = 0
             If arg = "All" Then
@@ -635,7 +623,7 @@ Public Class Form1
                             ' registration. For example "AAAAAA;CALL1;REG1" gives fields(0)
                             ' "AAAAAA" and fields(2) "REG1". A value with fewer than three fields
                             ' makes fields(2) throw, and the outer Catch handles it.
-                            Dim fields() As String = myReader("flightid").ToString.Split(CChar(";"))
+                            Dim fields() As String = myReader("flightid").ToString.Split(";"c)
                             Dim hexcode As String = fields(0)
                             Dim flsq = CInt(myReader("firstsquawk").ToString())
                             ' The squawk is stored as an integer and loses leading zeros. This
@@ -649,7 +637,7 @@ Public Class Form1
                             Dim callsign As String
                             ' A callsign made only of "@" characters is shown as a missing
                             ' callsign.
-                            If fields(1).Length = 0 Or fields(1).ToString = "@@@@@@@@" Then : callsign = "--------"
+                            If fields(1).Length = 0 Or fields(1) = "@@@@@@@@" Then : callsign = "--------"
                             Else
                                 callsign = fields(1)
                             End If
@@ -766,7 +754,7 @@ Public Class Form1
         EmerCB.Enabled = True
         IntCB.Enabled = True
         NORegCB.Enabled = True
-        Me.Cursor() = Cursors.Default
+        Me.Cursor = Cursors.Default
         Setlables()
         ' emer runs after Setlables, so the grid colours are applied before any alert box blocks
         ' the form.
@@ -819,7 +807,7 @@ Public Class Form1
         ' MainGB stays disabled until BackgroundWorker1_RunWorkerCompleted turns it back on.
         MainGB.Enabled = False
         Try
-            statuslab.Text() = (" --- Please Wait loading Full Report")
+            statuslab.Text = " --- Please Wait loading Full Report"
             CountLab.Text = "Total: 0"
             NoReglab.Text = "NO-REG: 0"
             UniqueLab.Text = "Unique Hex: 0"
@@ -836,7 +824,7 @@ Public Class Form1
             ' The bar advances once per row read, not once per row kept.
             ProgressBar1.Maximum = count
             BackgroundWorker1.RunWorkerAsync("All")
-            Me.Cursor() = Cursors.Default
+            Me.Cursor = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -864,7 +852,7 @@ Public Class Form1
         EmerCB.BackColor = DefaultBackColor
         EmerCB.ForeColor = DefaultForeColor
 
-        statuslab.Text = ("Please select a report database")
+        statuslab.Text = "Please select a report database"
         CountLab.Text = "Total: 0"
         NoReglab.Text = "NO-REG: 0"
         UniqueLab.Text = "Unique Hex: 0"
@@ -883,9 +871,9 @@ Public Class Form1
         ' Write to a file 
 
         Dim writer As TextWriter = New StreamWriter("Reports\PPLVLog-" & datetimestring & ".txt")
-        writer.WriteLine(("PlanePlotter Log from " & My.Settings.maillocation & " for " & reportTime & " Times are UTC"))
-        writer.WriteLine(("Author: " & My.Settings.mailname & ", Location: " & My.Settings.maillocation & ", Receiver: " & My.Settings.receiver))
-        writer.WriteLine(("Created with Alex Samples PlanePlotter Report Viewer " & progver))
+        writer.WriteLine("PlanePlotter Log from " & My.Settings.maillocation & " for " & reportTime & " Times are UTC")
+        writer.WriteLine("Author: " & My.Settings.mailname & ", Location: " & My.Settings.maillocation & ", Receiver: " & My.Settings.receiver)
+        writer.WriteLine("Created with Alex Samples PlanePlotter Report Viewer " & progver)
         writer.WriteLine()
         writer.WriteLine("-------------------------------------------")
         writer.WriteLine()
@@ -942,12 +930,12 @@ Public Class Form1
         End If
 
         Try
-            Me.Cursor() = Cursors.WaitCursor
+            Me.Cursor = Cursors.WaitCursor
             Dim sb As New StringBuilder
-            sb.AppendLine(("PlanePlotter Log from " & My.Settings.maillocation & " for " & reportTime & " Times are UTC"))
+            sb.AppendLine("PlanePlotter Log from " & My.Settings.maillocation & " for " & reportTime & " Times are UTC")
             sb.AppendLine("Location: " & My.Settings.maillocation & ", Author " & My.Settings.mailname & ", Receiver:  " & My.Settings.receiver)
             sb.AppendLine()
-            sb.AppendLine(("Created with Alex Samples PlanePlotter Report Viewer " & progver))
+            sb.AppendLine("Created with Alex Samples PlanePlotter Report Viewer " & progver)
             sb.AppendLine("Download From: http://www.viewer-author.example/planeplotter/ppreportviewer.php")
             sb.AppendLine()
             sb.AppendLine(CountLab.Text & ", " & UniqueLab.Text)
@@ -1093,7 +1081,7 @@ Public Class Form1
             If Label4.Text = My.Settings.sendtime.ToString("HH:mm:ss") Then
                 ' The folder and the file name are joined with no separator, so comms.LogDirectory
                 ' must already end with a path separator.
-                If System.IO.File.Exists((comms.LogDirectory & autorepname)) Then
+                If System.IO.File.Exists(comms.LogDirectory & autorepname) Then
                     AutoMailBG.RunWorkerAsync("All")
                     Exit Sub
                 Else : statuslab.Text = autorepname & " Not Found"
@@ -1285,7 +1273,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
                                 Exit While
                             End If
 
-                            Dim fields() As String = myReader("flightid").ToString.Split(CChar(";"))
+                            Dim fields() As String = myReader("flightid").ToString.Split(";"c)
                             Dim hexcode As String = fields(0)
                             Dim flsq = CInt(myReader("firstsquawk").ToString())
                             Dim firstsquawk As String = Microsoft.VisualBasic.Right("0000" & flsq.ToString, 4)
@@ -1293,7 +1281,7 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
                             Dim lastsquawk As String = Microsoft.VisualBasic.Right("0000" & llsq.ToString, 4)
 
                             Dim callsign As String
-                            If fields(1).Length = 0 Or fields(1).ToString = "@@@@@@@@" Then : callsign = "--------"
+                            If fields(1).Length = 0 Or fields(1) = "@@@@@@@@" Then : callsign = "--------"
                             Else
                                 callsign = fields(1)
                             End If
@@ -1442,16 +1430,16 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
             EmerCB.Checked = False
             IntCB.BackColor = My.Settings.intcolour
             IntCB.ForeColor = My.Settings.inttextcolour
-            Me.Cursor() = Cursors.WaitCursor
+            Me.Cursor = Cursors.WaitCursor
             ' Unchecking NORegCB and EmerCB above runs their handlers, and each of them sets
             ' PPData.Filter to "". This filter must therefore be assigned after those calls, or it
             ' would be wiped straight away. The same order holds in NORegCB_CheckedChanged and
             ' EmerCB_CheckedChanged.
             PPData.Filter = "Int ='Yes'"
-            Me.Cursor() = Cursors.Default
-        Else : Me.Cursor() = Cursors.WaitCursor
+            Me.Cursor = Cursors.Default
+        Else : Me.Cursor = Cursors.WaitCursor
             PPData.Filter = ""
-            Me.Cursor() = Cursors.Default
+            Me.Cursor = Cursors.Default
 
             IntCB.ForeColor = DefaultForeColor
 
@@ -1472,12 +1460,12 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
                 EmerCB.Checked = False
                 NORegCB.BackColor = My.Settings.intcolour
                 NORegCB.ForeColor = My.Settings.inttextcolour
-                Me.Cursor() = Cursors.WaitCursor
+                Me.Cursor = Cursors.WaitCursor
                 PPData.Filter = "Reg ='.NO-REG'"
-                Me.Cursor() = Cursors.Default
-            Else : Me.Cursor() = Cursors.WaitCursor
+                Me.Cursor = Cursors.Default
+            Else : Me.Cursor = Cursors.WaitCursor
                 PPData.Filter = ""
-                Me.Cursor() = Cursors.Default
+                Me.Cursor = Cursors.Default
                 NORegCB.ForeColor = DefaultForeColor
                 NORegCB.BackColor = DefaultBackColor
             End If
@@ -1492,12 +1480,12 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
             NORegCB.Checked = False
             EmerCB.BackColor = My.Settings.emercolour
             EmerCB.ForeColor = My.Settings.emertextcolour
-            Me.Cursor() = Cursors.WaitCursor
+            Me.Cursor = Cursors.WaitCursor
             PPData.Filter = "FirstSquawk ='7700' or lastsquawk = '7700' or firstsquawk = '7600' or lastsquawk = '7600' or firstsquawk = '7500' or lastsquawk = '7500'"
-            Me.Cursor() = Cursors.Default
-        Else : Me.Cursor() = Cursors.WaitCursor
+            Me.Cursor = Cursors.Default
+        Else : Me.Cursor = Cursors.WaitCursor
             PPData.Filter = ""
-            Me.Cursor() = Cursors.Default
+            Me.Cursor = Cursors.Default
             EmerCB.BackColor = DefaultBackColor
             EmerCB.ForeColor = DefaultForeColor
         End If
@@ -1513,8 +1501,8 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
 
         End If
 
-        Dim col As String = (DataGridView1.Columns(DataGridView1.CurrentCell.ColumnIndex).DataPropertyName.ToString)
-        Dim val As String = (DataGridView1.CurrentCell.Value.ToString)
+        Dim col As String = DataGridView1.Columns(DataGridView1.CurrentCell.ColumnIndex).DataPropertyName
+        Dim val As String = DataGridView1.CurrentCell.Value.ToString
         ' This is an exact match on the current cell's value, using the bound column name rather
         ' than the header text.
         PPData.Filter = col & " = '" & val.Replace("'", "''") & "'"
@@ -1524,8 +1512,8 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
         If DataGridView1.RowCount > 0 Then
             ' The header text is used only for the menu caption. The filter itself uses
             ' DataPropertyName.
-            Dim col As String = (DataGridView1.Columns(DataGridView1.CurrentCell.ColumnIndex).HeaderText)
-            Dim val As String = (DataGridView1.CurrentCell.Value.ToString)
+            Dim col As String = DataGridView1.Columns(DataGridView1.CurrentCell.ColumnIndex).HeaderText
+            Dim val As String = DataGridView1.CurrentCell.Value.ToString
             If DataGridView1.CurrentRow.Index >= 0 Then
                 GetDataToolStripMenuItem.Text = "Display all " & val & " " & col
             End If
@@ -1540,15 +1528,14 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
     Private Sub ReScan(ByVal dtTab As String)
         If dtTab = "Man" Then
             If dt.Rows.Count >= 0 Then
-                Dim n As Integer = dt.Rows.Count
+                Dim n As Integer = 0
                 Dim i As Integer = dt.Rows.Count - 1
-                n = 0
                 While n <= i
                     Dim reg As String
                     Dim type As String
                     Dim hexcode As String
                     If dt.Rows(n)("Reg").ToString = ".NO-REG" Then
-                        hexcode = (dt.Rows(n)("HexCode").ToString)
+                        hexcode = dt.Rows(n)("HexCode").ToString
 
                         reg = GetReg(hexcode)
                         ' GetReg returns "--------" only when the lookup threw. In that case the
@@ -1570,15 +1557,14 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
             End If
         ElseIf dtTab = "Auto" Then
             If dtauto.Rows.Count >= 0 Then
-                Dim n As Integer = dtauto.Rows.Count
+                Dim n As Integer = 0
                 Dim i As Integer = dtauto.Rows.Count - 1
-                n = 0
                 While n <= i
                     Dim reg As String
                     Dim type As String
                     Dim hexcode As String
                     If dtauto.Rows(n)("Reg").ToString = ".NO-REG" Then
-                        hexcode = (dtauto.Rows(n)("HexCode").ToString)
+                        hexcode = dtauto.Rows(n)("HexCode").ToString
 
                         reg = GetReg(hexcode)
                         If reg <> "--------" Then
