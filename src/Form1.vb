@@ -1259,9 +1259,9 @@ vbNewLine & "First Time: " & DataGridView1.CurrentRow.Cells("FirstTime").Value.T
             autorepname = "pp_report" & Format(Now.AddDays(-1), "yyyyMMdd") & "00.sqb"
             ' The scheduled mail always reads yesterday's report from the logs folder, independent
             ' of whatever file is loaded in the grid, and keeps its day apart from reportTime.
-            autoreportTime = comms.UnixToDate(GetDate("SELECT lasttime FROM PPreport order by lasttime desc limit 1", comms.LogDirectory & (autorepname)))
+            autoreportTime = comms.UnixToDate(GetDate("SELECT lasttime FROM PPreport order by lasttime desc limit 1", comms.LogDirectory & autorepname))
 
-            Using sqliteConn As New SQLiteConnection("Data Source=" & comms.LogDirectory & (autorepname) & ";")
+            Using sqliteConn As New SQLiteConnection("Data Source=" & comms.LogDirectory & autorepname & ";")
                 Using sqliteCmd As New SQLiteCommand(arg, sqliteConn)
                     sqliteConn.Open()
                     Try
